@@ -1,0 +1,465 @@
+Option Explicit On
+Imports System.Drawing
+Imports System.Drawing.Drawing2D
+Imports Microsoft.WindowsMobile.Status
+Imports Microsoft.Win32
+
+Module Phone
+
+    ''' <summary>
+    ''' All icons below load once, the first time the module is touched. If any file is missing from
+    ''' Config.DirGfx, module initialization throws and no member of Phone is usable. The getters
+    ''' hand out these shared instances, so a caller that disposes one breaks every later call that
+    ''' returns it.
+    ''' </summary>
+    Private Dsk As Bitmap = New Bitmap(Config.DirGfx & "\Desktop.bmp")
+    Private WiFi As Bitmap = New Bitmap(Config.DirGfx & "\WiFi.bmp")
+    Private Bluetooth As Bitmap = New Bitmap(Config.DirGfx & "\Bluetooth.bmp")
+    Private Alarm As Bitmap = New Bitmap(Config.DirGfx & "\alarm.bmp")
+    Private VolSi As Bitmap = New Bitmap(Config.DirGfx & "\VolSi.bmp")
+    Private Vibro As Bitmap = New Bitmap(Config.DirGfx & "\Vibro.bmp")
+    Private VolNo As Bitmap = New Bitmap(Config.DirGfx & "\VolNo.bmp")
+    Private Bat As Bitmap = New Bitmap(Config.DirGfx & "\bat.bmp")
+    Private BatLow_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batlow_charge.bmp")
+    Private BatLow As Bitmap = New Bitmap(Config.DirGfx & "\batlow.bmp")
+    Private BatMed_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batmed_charge.bmp")
+    Private BatMed As Bitmap = New Bitmap(Config.DirGfx & "\batmed.bmp")
+    Private BatHigh_Charge As Bitmap = New Bitmap(Config.DirGfx & "\bathigh_charge.bmp")
+    Private BatHigh As Bitmap = New Bitmap(Config.DirGfx & "\bathigh.bmp")
+    Private BatVeryHigh_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batveryhigh_charge.bmp")
+    Private BatVeryHigh As Bitmap = New Bitmap(Config.DirGfx & "\batveryhigh.bmp")
+    Private BatVeryLow_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batverylow_charge.bmp")
+    Private BatVeryLow As Bitmap = New Bitmap(Config.DirGfx & "\batverylow.bmp")
+    Private LineaVeryHigh As Bitmap = New Bitmap(Config.DirGfx & "\LineaVeryHigh.bmp")
+    Private LineaHigh As Bitmap = New Bitmap(Config.DirGfx & "\LineaHigh.bmp")
+    Private LineaMed As Bitmap = New Bitmap(Config.DirGfx & "\LineaMed.bmp")
+    Private LineaLow As Bitmap = New Bitmap(Config.DirGfx & "\LineaLow.bmp")
+    Private LineaVeryLow As Bitmap = New Bitmap(Config.DirGfx & "\LineaVeryLow.bmp")
+
+    ''' <summary>
+    ''' Settings-screen copies of the icons above, one for each normal icon. Every getter's Settings
+    ''' branch must return from this set.
+    ''' </summary>
+    Private DskSet As Bitmap = New Bitmap(Config.DirGfx & "\Desktop_settings.bmp")
+    Private WiFiSet As Bitmap = New Bitmap(Config.DirGfx & "\WiFi_settings.bmp")
+    Private BluetoothSet As Bitmap = New Bitmap(Config.DirGfx & "\Bluetooth_settings.bmp")
+    Private AlarmSet As Bitmap = New Bitmap(Config.DirGfx & "\alarm_settings.bmp")
+    Private VolSiSet As Bitmap = New Bitmap(Config.DirGfx & "\VolSi_settings.bmp")
+    Private VibroSet As Bitmap = New Bitmap(Config.DirGfx & "\Vibro_settings.bmp")
+    Private VolNoSet As Bitmap = New Bitmap(Config.DirGfx & "\VolNo_settings.bmp")
+    Private BatSet As Bitmap = New Bitmap(Config.DirGfx & "\bat_settings.bmp")
+    Private BatLowSet_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batlow_charge_settings.bmp")
+    Private BatLowSet As Bitmap = New Bitmap(Config.DirGfx & "\batlow_settings.bmp")
+    Private BatMedSet_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batmed_charge_settings.bmp")
+    Private BatMedSet As Bitmap = New Bitmap(Config.DirGfx & "\batmed_settings.bmp")
+    Private BatHighSet_Charge As Bitmap = New Bitmap(Config.DirGfx & "\bathigh_charge_settings.bmp")
+    Private BatHighSet As Bitmap = New Bitmap(Config.DirGfx & "\bathigh_settings.bmp")
+    Private BatVeryHighSet_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batveryhigh_charge_settings.bmp")
+    Private BatVeryHighSet As Bitmap = New Bitmap(Config.DirGfx & "\batveryhigh_settings.bmp")
+    Private BatVeryLowSet_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batverylow_charge_settings.bmp")
+    Private BatVeryLowSet As Bitmap = New Bitmap(Config.DirGfx & "\batverylow_settings.bmp")
+    Private LineaVeryHighSet As Bitmap = New Bitmap(Config.DirGfx & "\LineaVeryHigh_settings.bmp")
+    Private LineaHighSet As Bitmap = New Bitmap(Config.DirGfx & "\LineaHigh_settings.bmp")
+    Private LineaMedSet As Bitmap = New Bitmap(Config.DirGfx & "\LineaMed_settings.bmp")
+    Private LineaLowSet As Bitmap = New Bitmap(Config.DirGfx & "\LineaLow_settings.bmp")
+    Private LineaVeryLowSet As Bitmap = New Bitmap(Config.DirGfx & "\LineaVeryLow_settings.bmp")
+    Public TopBarBMP As Bitmap
+    Public TopBarBMPSet As Bitmap
+    Private UpdateTopBar As Date
+
+    Public Batteria As New drateTixButton("Batteria")
+    Public BatteriaSet As New drateTixButton("BatteriaSet")
+    Public LineaBmp As New drateTixButton("Linea")
+    Public LineaBmpSet As New drateTixButton("LineaSet")
+    Public LineaTxt As Windows.Forms.Label
+    Public Altoparlante As New drateTixButton("Altoparlante")
+    Public AltoparlanteSet As New drateTixButton("AltoparlanteSet")
+    Public BT As New drateTixButton("BT")
+    Public BTSet As New drateTixButton("BTSet")
+    Public WF As New drateTixButton("WF")
+    Public WFSet As New drateTixButton("WFSet")
+    Public Desktop As New drateTixButton("Desktop")
+    Public DesktopSet As New drateTixButton("DesktopSet")
+    Public AlarmBmp As New drateTixButton("Alarm")
+    Public AlarmBmpSet As New drateTixButton("AlarmSet")
+
+    Public Ora As String
+    Public OraRect As Rectangle
+    Public OperatorRect As Rectangle
+    Public TopTextSize As SizeF
+
+
+    ''' <summary>
+    ''' Returns Nothing when there is no active connection or the check fails, so callers must allow
+    ''' for no icon.
+    ''' </summary>
+    Public Function GetConn(ByVal Settings As Boolean) As Bitmap
+        Dim conn As Bitmap = Nothing
+        Try
+            If ConnActive() Then
+                If Settings = True Then
+                    conn = DskSet
+                Else
+                    conn = Dsk
+                End If
+            End If
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone GetConn Error: " & ex.Message)
+        End Try
+        Return conn
+    End Function
+
+    Public Function ConnActive() As Boolean
+        Dim conn As Boolean = False
+        Try
+            ' Any connection at all counts as active; the type of connection is not checked.
+            If SystemState.ConnectionsCount > 0 Then
+                conn = True
+            End If
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone ConnActive Error: " & ex.Message)
+        End Try
+        Return conn
+    End Function
+
+    Public Function GetWF(ByVal Settings As Boolean) As Bitmap
+        Dim WF As Bitmap = Nothing
+        Try
+            If WFActive() Then
+                If Settings = True Then
+                    Return WiFiSet
+                Else
+                    Return WiFi
+                End If
+            End If
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone GetWF Error: " & ex.Message)
+        End Try
+        Return WF
+    End Function
+
+    Public Function WFActive() As Boolean
+        Dim WF As Boolean = False
+        Try
+            ' A missing "Wifi" value defaults to "1", so it reads as inactive.
+            Dim state As String = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\" & "System\State\Hardware", "Wifi", "1"))
+
+            ' Only "5" and "1" mean inactive; any other value, including ones not listed here,
+            ' shows the Wi-Fi icon.
+            If state <> "5" And state <> "1" Then WF = True
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone WFActive Error: " & ex.Message)
+        End Try
+        Return WF
+    End Function
+
+    Public Function GetBT(ByVal Settings As Boolean) As Bitmap
+        Dim bt As Bitmap = Nothing
+        Try
+            If BTActive() Then
+                If Settings = True Then
+                    Return BluetoothSet
+                Else
+                    Return Bluetooth
+                End If
+            End If
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone GetBT Error: " & ex.Message)
+        End Try
+        Return bt
+    End Function
+
+    Public Function BTActive() As Boolean
+        Dim bt As Boolean = False
+        Try
+            ' The defaults "8" and "0" make a missing value read as off.
+            Dim state As String = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\" & "System\State\Hardware", "Bluetooth", "8"))
+            Dim statePower As String = CStr(Registry.GetValue("HKEY_LOCAL_MACHINE\" & "System\CurrentControlSet\Control\Power\State", "Bluetooth", "0"))
+
+            ' Both the hardware state and the power state must agree before the icon shows; either
+            ' one alone is not enough.
+            If state <> "8" And statePower <> "0" Then bt = True
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone BTActive Error: " & ex.Message)
+        End Try
+        Return bt
+    End Function
+
+    Public Function GetAlarm(ByVal Settings As Boolean) As Bitmap
+        Dim alarmImage As Bitmap = Nothing
+        Try
+            If AlarmActive() Then
+                If Settings = True Then
+                    Return AlarmSet
+                Else
+                    Return Alarm
+                End If
+            End If
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone GetAlarm Error: " & ex.Message)
+        End Try
+        Return alarmImage
+    End Function
+
+    Public Function AlarmActive() As Boolean
+        Dim Alarm As Boolean = False
+        Try
+            ' Only the presence of the "Next" value is tested. Its content is never read, so any
+            ' stored value shows the alarm icon.
+            If Not Registry.GetValue("HKEY_CURRENT_USER\" & "System\State\Shell\Alarms", "Next", Nothing) Is Nothing Then
+                Alarm = True
+            Else
+                Alarm = False
+            End If
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone AlarmActive Error: " & ex.Message)
+        End Try
+        Return Alarm
+    End Function
+
+    Public Function GetRing(ByVal Settings As Boolean) As Bitmap
+        Dim ring As Bitmap = Nothing
+        Try
+            ' Modes "0", "1" and "2" map to normal, vibrate and silent. Any other value falls
+            ' through and returns Nothing. A missing value defaults to "0", so it shows as normal.
+            Dim RingType As String = CStr(Registry.GetValue("HKEY_CURRENT_USER\ControlPanel\Notifications\ShellOverrides", "Mode", "0"))
+            Select Case RingType
+                Case "0"
+                    If Settings = True Then
+                        Return VolSiSet
+                    Else
+                        Return VolSi
+                    End If
+                Case "1"
+                    If Settings = True Then
+                        Return VibroSet
+                    Else
+                        Return Vibro
+                    End If
+                Case "2"
+                    If Settings = True Then
+                        Return VolNoSet
+                    Else
+                        Return VolNo
+                    End If
+            End Select
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone GetRing Error: " & ex.Message)
+        End Try
+        Return ring
+    End Function
+
+    Public Function GetRingTxt() As String
+        Dim ring As String = Nothing
+        Try
+            ' Must use the same mode mapping as GetRing so the text and the icon agree. An unknown
+            ' mode returns Nothing.
+            Dim RingType As String = CStr(Registry.GetValue("HKEY_CURRENT_USER\ControlPanel\Notifications\ShellOverrides", "Mode", "0"))
+            Select Case RingType
+                Case "0"
+                    Return "Normal"
+                Case "1"
+                    Return "Vibro"
+                Case "2"
+                    Return "Silent"
+            End Select
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone GetRingTxt Error: " & ex.Message)
+        End Try
+        Return ring
+    End Function
+
+    Public Function GetBatteria(ByVal Settings As Boolean) As Bitmap
+        Dim batImage As Bitmap = Nothing
+        Try
+            ' The Settings branch returns straight from each case, while the other branch assigns
+            ' batImage. Both must cover the same levels.
+            If Settings = True Then
+                Select Case SystemState.PowerBatteryStrength
+                    Case Microsoft.WindowsMobile.Status.BatteryLevel.Low
+                        ' Charging is read again in each case, so the level and the charging state
+                        ' come from two separate reads.
+                        If SystemState.PowerBatteryState = BatteryState.Charging Then
+                            Return BatLowSet_Charge
+                        Else
+                            Return BatLowSet
+                        End If
+                    Case Microsoft.WindowsMobile.Status.BatteryLevel.Medium
+                        If SystemState.PowerBatteryState = BatteryState.Charging Then
+                            Return BatMedSet_Charge
+                        Else
+                            Return BatMedSet
+                        End If
+                    Case Microsoft.WindowsMobile.Status.BatteryLevel.High
+                        If SystemState.PowerBatteryState = BatteryState.Charging Then
+                            Return BatHighSet_Charge
+                        Else
+                            Return BatHighSet
+                        End If
+                    Case Microsoft.WindowsMobile.Status.BatteryLevel.VeryHigh
+                        If SystemState.PowerBatteryState = BatteryState.Charging Then
+                            Return BatVeryHighSet_Charge
+                        Else
+                            Return BatVeryHighSet
+                        End If
+                    Case Microsoft.WindowsMobile.Status.BatteryLevel.VeryLow
+                        If SystemState.PowerBatteryState = BatteryState.Charging Then
+                            Return BatVeryLowSet_Charge
+                        Else
+                            Return BatVeryLowSet
+                        End If
+                    ' Any level not listed, such as an unknown reading, gets the plain battery
+                    ' icon, not Nothing.
+                    Case Else
+                        Return BatSet
+                End Select
+            Else
+                Select Case SystemState.PowerBatteryStrength
+                    Case Microsoft.WindowsMobile.Status.BatteryLevel.Low
+                        If SystemState.PowerBatteryState = BatteryState.Charging Then
+                            batImage = BatLow_Charge
+                        Else
+                            batImage = BatLow
+                        End If
+                    Case Microsoft.WindowsMobile.Status.BatteryLevel.Medium
+                        If SystemState.PowerBatteryState = BatteryState.Charging Then
+                            batImage = BatMed_Charge
+                        Else
+                            batImage = BatMed
+                        End If
+                    Case Microsoft.WindowsMobile.Status.BatteryLevel.High
+                        If SystemState.PowerBatteryState = BatteryState.Charging Then
+                            batImage = BatHigh_Charge
+                        Else
+                            batImage = BatHigh
+                        End If
+                    Case Microsoft.WindowsMobile.Status.BatteryLevel.VeryHigh
+                        If SystemState.PowerBatteryState = BatteryState.Charging Then
+                            batImage = BatVeryHigh_Charge
+                        Else
+                            batImage = BatVeryHigh
+                        End If
+                    Case Microsoft.WindowsMobile.Status.BatteryLevel.VeryLow
+                        If SystemState.PowerBatteryState = BatteryState.Charging Then
+                            batImage = BatVeryLow_Charge
+                        Else
+                            batImage = BatVeryLow
+                        End If
+                    Case Else
+                        batImage = Bat
+                End Select
+            End If
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone GetBatteria Error: " & ex.Message)
+        End Try
+        Return batImage
+    End Function
+
+    Public Function GetBatteriaTxt() As String
+        ' This first read sits outside the Try, so a failure here reaches the caller instead of
+        ' being logged. The text is the enum name, e.g. "Medium", or "Medium_charge" while
+        ' charging.
+        GetBatteriaTxt = SystemState.PowerBatteryStrength.ToString
+        Try
+            If SystemState.PowerBatteryState = BatteryState.Charging Then
+                GetBatteriaTxt = SystemState.PowerBatteryStrength.ToString & "_charge"
+            End If
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone GetBatteriaTxt Error: " & ex.Message)
+        End Try
+    End Function
+
+    Public Function GetLineaBmp(ByVal Settings As Boolean) As Bitmap
+        Dim Linea As Bitmap = Nothing
+        Try
+            ' Cases are tested top-down, so the thresholds must stay in descending order. Each
+            ' bound is strict: 75 gives High, exactly 90 gives High, exactly 30 gives VeryLow.
+            ' Zero or less matches nothing and returns Nothing.
+            Select Case SystemState.PhoneSignalStrength
+                ' The Settings case returns at once, while the normal case falls through to the
+                ' final Return. Both give the same result.
+                Case Is > 90
+                    If Settings = True Then
+                        Return LineaVeryHighSet
+                    Else
+                        Linea = LineaVeryHigh
+                    End If
+                Case Is > 70
+                    If Settings = True Then
+                        Return LineaHighSet
+                    Else
+                        Linea = LineaHigh
+                    End If
+                Case Is > 50
+                    If Settings = True Then
+                        Return LineaMedSet
+                    Else
+                        Linea = LineaMed
+                    End If
+                Case Is > 30
+                    If Settings = True Then
+                        Return LineaLowSet
+                    Else
+                        Linea = LineaLow
+                    End If
+                Case Is > 0
+                    If Settings = True Then
+                        Return LineaVeryLowSet
+                    Else
+                        Linea = LineaVeryLow
+                    End If
+            End Select
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone GetLineaBmp Error: " & ex.Message)
+        End Try
+        Return Linea
+    End Function
+
+    Public Function GetLineaBmpTxT() As String
+        Dim linea As String = Nothing
+        Try
+            ' Must keep the same thresholds as GetLineaBmp so the text names the band whose icon
+            ' is shown. Zero or less returns Nothing.
+            Select Case SystemState.PhoneSignalStrength
+                Case Is > 90
+                    Return ">90"
+                Case Is > 70
+                    Return ">70"
+                Case Is > 50
+                    Return ">50"
+                Case Is > 30
+                    Return ">30"
+                Case Is > 0
+                    Return ">0"
+            End Select
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone GetLineaBmpTxT Error: " & ex.Message)
+        End Try
+        Return linea
+    End Function
+
+    Public Function GetLineaTxt() As Windows.Forms.Label
+        ' A new Label is built on every call, and the caller owns it. If the operator read fails,
+        ' the Label comes back with empty text and default position.
+        Dim linea As New Windows.Forms.Label
+        Try
+            ' In VB string comparison Nothing equals String.Empty, so a null operator name also
+            ' takes the NO SERVICE branch and ToUpper is never called on it.
+            If SystemState.PhoneOperatorName <> String.Empty Then
+                linea.Text = SystemState.PhoneOperatorName.ToUpper
+                ' The operator name is placed just right of the signal icon, with a gap of 1 *
+                ' Scala. LineaBmp must already have its position and width set before this runs.
+                linea.Left = LineaBmp.GetPos.X + LineaBmp.Width + (1 * Scala)
+            Else
+                ' With no operator, the text starts near the left edge rather than after the
+                ' signal icon.
+                linea.Left = (1 * Scala)
+                linea.Text = "NO SERVICE"
+            End If
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone GetLineaTxt Error: " & ex.Message)
+        End Try
+        Return linea
+    End Function
+
+End Module
