@@ -7,11 +7,11 @@ Module Config
     ''' LangFile, the default commands and every bitmap below are built from this value. Moved
     ''' lower, those paths would be built from an empty string.
     ''' </summary>
-    Public DirProgram As String = Path.GetDirectoryName([Assembly].GetExecutingAssembly().GetName().CodeBase) 'path of the programm
+    Public DirProgram As String = Path.GetDirectoryName([Assembly].GetExecutingAssembly().Location) 'path of the programm
     ''' <summary>
     ''' Every file bitmap below is loaded from this folder.
     ''' </summary>
-    Public DirGfx As String = DirProgram & "\gfx" 'gfx folder
+    Public DirGfx As String = Path.Combine(DirProgram, "gfx") 'gfx folder
     Public LangFile As String = DirProgram & "\lang.txt" 'languages txt file
     Public VersionProgram As String = [Assembly].GetExecutingAssembly().GetName().Version.ToString() 'Programm version
     Public NewPage As Integer = 1 'store the number of the first new page (default 1)
@@ -130,30 +130,30 @@ Module Config
     ''' These bitmaps load the first time any member of Config is used. One missing or unreadable
     ''' file under gfx makes the whole module fail to initialize, so no setting here becomes usable.
     ''' </summary>
-    Public Ico00 As New Bitmap(DirGfx + "\0.png")
-    Public Ico01 As New Bitmap(DirGfx + "\1.png")
-    Public Ico02 As New Bitmap(DirGfx + "\2.png")
-    Public Ico03 As New Bitmap(DirGfx + "\3.png")
-    Public Ico04 As New Bitmap(DirGfx + "\4.png")
-    Public Ico05 As New Bitmap(DirGfx + "\5.png")
-    Public Ico06 As New Bitmap(DirGfx + "\6.png")
-    Public Ico07 As New Bitmap(DirGfx + "\7.png")
-    Public Ico08 As New Bitmap(DirGfx + "\8.png")
-    Public Ico09 As New Bitmap(DirGfx + "\9.png")
-    Public Ico10 As New Bitmap(DirGfx + "\10.png")
-    Public Ico11 As New Bitmap(DirGfx + "\11.png")
-    Public IcoAdd As New Bitmap(DirGfx + "\Add.png")
+    Public Ico00 As New Bitmap(Path.Combine(DirGfx, "0.png"))
+    Public Ico01 As New Bitmap(Path.Combine(DirGfx, "1.png"))
+    Public Ico02 As New Bitmap(Path.Combine(DirGfx, "2.png"))
+    Public Ico03 As New Bitmap(Path.Combine(DirGfx, "3.png"))
+    Public Ico04 As New Bitmap(Path.Combine(DirGfx, "4.png"))
+    Public Ico05 As New Bitmap(Path.Combine(DirGfx, "5.png"))
+    Public Ico06 As New Bitmap(Path.Combine(DirGfx, "6.png"))
+    Public Ico07 As New Bitmap(Path.Combine(DirGfx, "7.png"))
+    Public Ico08 As New Bitmap(Path.Combine(DirGfx, "8.png"))
+    Public Ico09 As New Bitmap(Path.Combine(DirGfx, "9.png"))
+    Public Ico10 As New Bitmap(Path.Combine(DirGfx, "10.png"))
+    Public Ico11 As New Bitmap(Path.Combine(DirGfx, "11.png"))
+    Public IcoAdd As New Bitmap(Path.Combine(DirGfx, "Add.png"))
     ''' <summary>
     ''' These dock images feed BottomIcosDef, so renaming a file here means renaming it in gfx too.
     ''' </summary>
-    Public IcoPhone As Bitmap = New Bitmap(DirGfx + "\Phone.png")
-    Public IcoMail As Bitmap = New Bitmap(DirGfx + "\Mail.png")
-    Public IcoInternet As Bitmap = New Bitmap(DirGfx + "\Internet.png")
-    Public IcoMusic As Bitmap = New Bitmap(DirGfx + "\Music.png")
-    Public IcoContact As Bitmap = New Bitmap(DirGfx + "\Contact.png")
-    Public IcoHome As Bitmap = New Bitmap(DirGfx + "\Home.png")
-    Public IcoPrev As Bitmap = New Bitmap(DirGfx + "\Prev.png")
-    Public IcoNext As Bitmap = New Bitmap(DirGfx + "\Next.png")
+    Public IcoPhone As Bitmap = New Bitmap(Path.Combine(DirGfx, "Phone.png"))
+    Public IcoMail As Bitmap = New Bitmap(Path.Combine(DirGfx, "Mail.png"))
+    Public IcoInternet As Bitmap = New Bitmap(Path.Combine(DirGfx, "Internet.png"))
+    Public IcoMusic As Bitmap = New Bitmap(Path.Combine(DirGfx, "Music.png"))
+    Public IcoContact As Bitmap = New Bitmap(Path.Combine(DirGfx, "Contact.png"))
+    Public IcoHome As Bitmap = New Bitmap(Path.Combine(DirGfx, "Home.png"))
+    Public IcoPrev As Bitmap = New Bitmap(Path.Combine(DirGfx, "Prev.png"))
+    Public IcoNext As Bitmap = New Bitmap(Path.Combine(DirGfx, "Next.png"))
 
     ''' <summary>
     ''' Index-parallel with ComsDef, NamesDef and TypesDef: entry i of each describes the same
@@ -212,23 +212,23 @@ Module Config
     ''' <summary>
     ''' Each button comes as a normal and a _push image, and both files must exist in gfx.
     ''' </summary>
-    Public Ok As New Bitmap(DirGfx + "\ok.bmp")
-    Public Ok_Push As New Bitmap(DirGfx + "\ok_push.bmp")
-    Public Save As New Bitmap(DirGfx + "\save.bmp")
-    Public Save_Push As New Bitmap(DirGfx + "\save_push.bmp")
-    Public Cancel As New Bitmap(DirGfx + "\cancel.bmp")
-    Public Cancel_Push As New Bitmap(DirGfx + "\cancel_push.bmp")
+    Public Ok As New Bitmap(Path.Combine(DirGfx, "ok.bmp"))
+    Public Ok_Push As New Bitmap(Path.Combine(DirGfx, "ok_push.bmp"))
+    Public Save As New Bitmap(Path.Combine(DirGfx, "save.bmp"))
+    Public Save_Push As New Bitmap(Path.Combine(DirGfx, "save_push.bmp"))
+    Public Cancel As New Bitmap(Path.Combine(DirGfx, "cancel.bmp"))
+    Public Cancel_Push As New Bitmap(Path.Combine(DirGfx, "cancel_push.bmp"))
 
     ''' <summary>
     ''' The Bitmap inside the brush has no other reference here, so it lives as long as BackSet
     ''' does.
     ''' </summary>
-    Public BackSet As New TextureBrush(New Bitmap(DirGfx + "\BackSettings.bmp"))
-    Public BottomBar As New Bitmap(DirGfx + "\Dashboard.bmp")
-    Public PalOn As New Bitmap(DirGfx + "\pal_on.bmp")
-    Public PalOff As New Bitmap(DirGfx + "\pal_off.bmp")
-    Public Browse As New Bitmap(DirGfx + "\browse.bmp")
-    Public Delete As New Bitmap(DirGfx + "\delete.bmp")
+    Public BackSet As New TextureBrush(New Bitmap(Path.Combine(DirGfx, "BackSettings.bmp")))
+    Public BottomBar As New Bitmap(Path.Combine(DirGfx, "Dashboard.bmp"))
+    Public PalOn As New Bitmap(Path.Combine(DirGfx, "pal_on.bmp"))
+    Public PalOff As New Bitmap(Path.Combine(DirGfx, "pal_off.bmp"))
+    Public Browse As New Bitmap(Path.Combine(DirGfx, "browse.bmp"))
+    Public Delete As New Bitmap(Path.Combine(DirGfx, "delete.bmp"))
 
 
 #Region "Language variables"

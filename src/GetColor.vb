@@ -4,9 +4,9 @@ Public Class GetColor
 
     Public Col As Color
     Private OldCol As Color
-    Private btnOk As New MyImageButton("Ok", Me, New Point(5, 27), Config.Ok)
+    Private btnOk As New drateTixButton("Ok", Me, New Point(5, 27), Config.Ok)
     Private btnCancel As _
-        New MyImageButton("Cancel", Me, New Point(Screen.PrimaryScreen.Bounds.Width - Config.Cancel.Width - 5, 27), Config.Cancel)
+        New drateTixButton("Cancel", Me, New Point(Screen.PrimaryScreen.Bounds.Width - Config.Cancel.Width - 5, 27), Config.Cancel)
 
 #Region "Status"
     Private WithEvents StatWF As New RegistryState("HKEY_LOCAL_MACHINE\System\State\Hardware", "WiFi")
@@ -31,7 +31,7 @@ Public Class GetColor
                 StatStrBat.Changed, StatBatStat.Changed
 
         Try
-            Phone.SetTopIcons(Me)
+            Phone.SetAndDrawTopIcons(Me)
             Me.Invalidate()
 
         Catch ex As Exception
@@ -41,7 +41,7 @@ Public Class GetColor
 
     Private Sub StatRot_Changed(ByVal sender As Object, ByVal args As Microsoft.WindowsMobile.Status.ChangeEventArgs) Handles StatRot.Changed
         Try
-            Phone.SetTopIcons(Me)
+            Phone.SetAndDrawTopIcons(Me)
 
             Try
                 ' Keeps Cancel 5 px from the right edge. On a 240-wide screen with a 60-wide image
@@ -103,7 +103,7 @@ Public Class GetColor
                 g.Clear(Color.FromArgb(197, 204, 212))
                 g.FillRectangle(Config.BackSet, 0, 0, PrimaryNewWidth, Config.BackSet.Image.Height)
 
-                Dim DrawingFont As Font = New Font("Arial", 12 / Config.Scala, FontStyle.Bold)
+                Dim DrawingFont As Font = New Font("Arial", CSng(12 / Config.Scala), FontStyle.Bold)
                 Dim SizeFont As SizeF = g.MeasureString("Pick a color", DrawingFont)
                 ' Centres the title in the gap between Ok's right edge and Cancel's left edge. For
                 ' example, Ok at 5 with width 60 ends at 65, and Cancel at 175 leaves a 110 gap;

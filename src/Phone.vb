@@ -12,57 +12,57 @@ Module Phone
     ''' hand out these shared instances, so a caller that disposes one breaks every later call that
     ''' returns it.
     ''' </summary>
-    Private Dsk As Bitmap = New Bitmap(Config.DirGfx & "\Desktop.bmp")
-    Private WiFi As Bitmap = New Bitmap(Config.DirGfx & "\WiFi.bmp")
-    Private Bluetooth As Bitmap = New Bitmap(Config.DirGfx & "\Bluetooth.bmp")
-    Private Alarm As Bitmap = New Bitmap(Config.DirGfx & "\alarm.bmp")
-    Private VolSi As Bitmap = New Bitmap(Config.DirGfx & "\VolSi.bmp")
-    Private Vibro As Bitmap = New Bitmap(Config.DirGfx & "\Vibro.bmp")
-    Private VolNo As Bitmap = New Bitmap(Config.DirGfx & "\VolNo.bmp")
-    Private Bat As Bitmap = New Bitmap(Config.DirGfx & "\bat.bmp")
-    Private BatLow_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batlow_charge.bmp")
-    Private BatLow As Bitmap = New Bitmap(Config.DirGfx & "\batlow.bmp")
-    Private BatMed_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batmed_charge.bmp")
-    Private BatMed As Bitmap = New Bitmap(Config.DirGfx & "\batmed.bmp")
-    Private BatHigh_Charge As Bitmap = New Bitmap(Config.DirGfx & "\bathigh_charge.bmp")
-    Private BatHigh As Bitmap = New Bitmap(Config.DirGfx & "\bathigh.bmp")
-    Private BatVeryHigh_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batveryhigh_charge.bmp")
-    Private BatVeryHigh As Bitmap = New Bitmap(Config.DirGfx & "\batveryhigh.bmp")
-    Private BatVeryLow_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batverylow_charge.bmp")
-    Private BatVeryLow As Bitmap = New Bitmap(Config.DirGfx & "\batverylow.bmp")
-    Private LineaVeryHigh As Bitmap = New Bitmap(Config.DirGfx & "\LineaVeryHigh.bmp")
-    Private LineaHigh As Bitmap = New Bitmap(Config.DirGfx & "\LineaHigh.bmp")
-    Private LineaMed As Bitmap = New Bitmap(Config.DirGfx & "\LineaMed.bmp")
-    Private LineaLow As Bitmap = New Bitmap(Config.DirGfx & "\LineaLow.bmp")
-    Private LineaVeryLow As Bitmap = New Bitmap(Config.DirGfx & "\LineaVeryLow.bmp")
+    Private Dsk As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "Desktop.bmp"))
+    Private WiFi As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "WiFi.bmp"))
+    Private Bluetooth As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "Bluetooth.bmp"))
+    Private Alarm As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "alarm.bmp"))
+    Private VolSi As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "VolSi.bmp"))
+    Private Vibro As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "Vibro.bmp"))
+    Private VolNo As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "VolNo.bmp"))
+    Private Bat As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "bat.bmp"))
+    Private BatLow_Charge As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batlow_charge.bmp"))
+    Private BatLow As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batlow.bmp"))
+    Private BatMed_Charge As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batmed_charge.bmp"))
+    Private BatMed As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batmed.bmp"))
+    Private BatHigh_Charge As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "bathigh_charge.bmp"))
+    Private BatHigh As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "bathigh.bmp"))
+    Private BatVeryHigh_Charge As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batveryhigh_charge.bmp"))
+    Private BatVeryHigh As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batveryhigh.bmp"))
+    Private BatVeryLow_Charge As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batverylow_charge.bmp"))
+    Private BatVeryLow As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batverylow.bmp"))
+    Private LineaVeryHigh As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "LineaVeryHigh.bmp"))
+    Private LineaHigh As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "LineaHigh.bmp"))
+    Private LineaMed As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "LineaMed.bmp"))
+    Private LineaLow As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "LineaLow.bmp"))
+    Private LineaVeryLow As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "LineaVeryLow.bmp"))
 
     ''' <summary>
     ''' Settings-screen copies of the icons above, one for each normal icon. Every getter's Settings
     ''' branch must return from this set.
     ''' </summary>
-    Private DskSet As Bitmap = New Bitmap(Config.DirGfx & "\Desktop_settings.bmp")
-    Private WiFiSet As Bitmap = New Bitmap(Config.DirGfx & "\WiFi_settings.bmp")
-    Private BluetoothSet As Bitmap = New Bitmap(Config.DirGfx & "\Bluetooth_settings.bmp")
-    Private AlarmSet As Bitmap = New Bitmap(Config.DirGfx & "\alarm_settings.bmp")
-    Private VolSiSet As Bitmap = New Bitmap(Config.DirGfx & "\VolSi_settings.bmp")
-    Private VibroSet As Bitmap = New Bitmap(Config.DirGfx & "\Vibro_settings.bmp")
-    Private VolNoSet As Bitmap = New Bitmap(Config.DirGfx & "\VolNo_settings.bmp")
-    Private BatSet As Bitmap = New Bitmap(Config.DirGfx & "\bat_settings.bmp")
-    Private BatLowSet_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batlow_charge_settings.bmp")
-    Private BatLowSet As Bitmap = New Bitmap(Config.DirGfx & "\batlow_settings.bmp")
-    Private BatMedSet_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batmed_charge_settings.bmp")
-    Private BatMedSet As Bitmap = New Bitmap(Config.DirGfx & "\batmed_settings.bmp")
-    Private BatHighSet_Charge As Bitmap = New Bitmap(Config.DirGfx & "\bathigh_charge_settings.bmp")
-    Private BatHighSet As Bitmap = New Bitmap(Config.DirGfx & "\bathigh_settings.bmp")
-    Private BatVeryHighSet_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batveryhigh_charge_settings.bmp")
-    Private BatVeryHighSet As Bitmap = New Bitmap(Config.DirGfx & "\batveryhigh_settings.bmp")
-    Private BatVeryLowSet_Charge As Bitmap = New Bitmap(Config.DirGfx & "\batverylow_charge_settings.bmp")
-    Private BatVeryLowSet As Bitmap = New Bitmap(Config.DirGfx & "\batverylow_settings.bmp")
-    Private LineaVeryHighSet As Bitmap = New Bitmap(Config.DirGfx & "\LineaVeryHigh_settings.bmp")
-    Private LineaHighSet As Bitmap = New Bitmap(Config.DirGfx & "\LineaHigh_settings.bmp")
-    Private LineaMedSet As Bitmap = New Bitmap(Config.DirGfx & "\LineaMed_settings.bmp")
-    Private LineaLowSet As Bitmap = New Bitmap(Config.DirGfx & "\LineaLow_settings.bmp")
-    Private LineaVeryLowSet As Bitmap = New Bitmap(Config.DirGfx & "\LineaVeryLow_settings.bmp")
+    Private DskSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "Desktop_settings.bmp"))
+    Private WiFiSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "WiFi_settings.bmp"))
+    Private BluetoothSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "Bluetooth_settings.bmp"))
+    Private AlarmSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "alarm_settings.bmp"))
+    Private VolSiSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "VolSi_settings.bmp"))
+    Private VibroSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "Vibro_settings.bmp"))
+    Private VolNoSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "VolNo_settings.bmp"))
+    Private BatSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "bat_settings.bmp"))
+    Private BatLowSet_Charge As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batlow_charge_settings.bmp"))
+    Private BatLowSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batlow_settings.bmp"))
+    Private BatMedSet_Charge As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batmed_charge_settings.bmp"))
+    Private BatMedSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batmed_settings.bmp"))
+    Private BatHighSet_Charge As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "bathigh_charge_settings.bmp"))
+    Private BatHighSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "bathigh_settings.bmp"))
+    Private BatVeryHighSet_Charge As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batveryhigh_charge_settings.bmp"))
+    Private BatVeryHighSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batveryhigh_settings.bmp"))
+    Private BatVeryLowSet_Charge As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batverylow_charge_settings.bmp"))
+    Private BatVeryLowSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "batverylow_settings.bmp"))
+    Private LineaVeryHighSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "LineaVeryHigh_settings.bmp"))
+    Private LineaHighSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "LineaHigh_settings.bmp"))
+    Private LineaMedSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "LineaMed_settings.bmp"))
+    Private LineaLowSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "LineaLow_settings.bmp"))
+    Private LineaVeryLowSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "LineaVeryLow_settings.bmp"))
     Public TopBarBMP As Bitmap
     Public TopBarBMPSet As Bitmap
     Private UpdateTopBar As Date
@@ -461,5 +461,82 @@ Module Phone
         End Try
         Return linea
     End Function
+
+    ''' <summary>
+    ''' Builds the status bar twice, TopBarBMP in the top bar colours and TopBarBMPSet in the settings
+    ''' look, and places the status buttons where both bars draw their images.
+    ''' </summary>
+    Public Sub SetAndDrawTopIcons(ByVal frm As Windows.Forms.Form)
+        Try
+            Dim DW As Integer = Windows.Forms.Screen.PrimaryScreen.Bounds.Width
+            Dim Operatore As String = GetLineaTxt.Text
+
+            Dim OperatorSize As SizeF
+            Ora = Now.ToShortTimeString
+            Using Tmp As New Bitmap(1, 1), G As Graphics = Graphics.FromImage(Tmp)
+                TopTextSize = G.MeasureString(Ora, TopFont)
+                OperatorSize = G.MeasureString(Operatore, TopFont)
+            End Using
+            Dim BarH As Integer = CInt(TopTextSize.Height) + 4 * Scala
+
+            'Left: signal and operator; centre: clock; right, from the edge: battery, ring, connection, WiFi, Bluetooth, alarm
+            Dim PosLeft As Integer = 1 * Scala
+            Dim PosRight As Integer = DW - 1 * Scala
+            Dim Buttons As drateTixButton() = {LineaBmp, Batteria, Altoparlante, Desktop, WF, BT, AlarmBmp}
+            Dim ButtonsSet As drateTixButton() = {LineaBmpSet, BatteriaSet, AltoparlanteSet, DesktopSet, WFSet, BTSet, AlarmBmpSet}
+            Dim Images As Bitmap() = {GetLineaBmp(False), GetBatteria(False), GetRing(False), GetConn(False), GetWF(False), GetBT(False), GetAlarm(False)}
+            Dim ImagesSet As Bitmap() = {GetLineaBmp(True), GetBatteria(True), GetRing(True), GetConn(True), GetWF(True), GetBT(True), GetAlarm(True)}
+            For B As Integer = 0 To Buttons.Length - 1
+                Dim Pos As Point
+                If Images(B) Is Nothing Then
+                    Pos = New Point(PosLeft, 0)
+                ElseIf B = 0 Then
+                    Pos = New Point(PosLeft, (BarH - Images(B).Height) \ 2)
+                    PosLeft += Images(B).Width
+                Else
+                    PosRight -= Images(B).Width + 1 * Scala
+                    Pos = New Point(PosRight, (BarH - Images(B).Height) \ 2)
+                End If
+                For Each Btn As drateTixButton In New drateTixButton() {Buttons(B), ButtonsSet(B)}
+                    Btn.Visible = Images(B) IsNot Nothing
+                    Btn.SetPos(Pos)
+                    If Btn.Visible Then
+                        Btn.Width = Images(B).Width
+                        Btn.Height = Images(B).Height
+                    End If
+                Next
+                Buttons(B).Image = Images(B)
+                ButtonsSet(B).Image = ImagesSet(B)
+            Next
+
+            Dim OperatorX As Integer = PosLeft + (1 * Scala)
+            OperatorRect = New Rectangle(OperatorX, 0, CInt(OperatorSize.Width), BarH)
+            OraRect = New Rectangle(CInt((DW - TopTextSize.Width) / 2), 0, CInt(TopTextSize.Width), BarH)
+
+            Dim NewBar As New Bitmap(DW, BarH)
+            Dim NewBarSet As New Bitmap(DW, BarH)
+            Using G As Graphics = Graphics.FromImage(NewBar), GSet As Graphics = Graphics.FromImage(NewBarSet)
+                G.Clear(Color.Transparent)
+                G.FillRectangle(New SolidBrush(Color.FromArgb(Math.Max(0, Math.Min(255, TopBarTransp)), ColorTopBar)), 0, 0, DW, BarH)
+                GSet.FillRectangle(BackSet, 0, 0, DW, BarH)
+                For B As Integer = 0 To Buttons.Length - 1
+                    Buttons(B).Paint(G)
+                    ButtonsSet(B).Paint(GSet)
+                Next
+                Dim TextY As Single = (BarH - TopTextSize.Height) / 2
+                G.DrawString(Operatore, TopFont, New SolidBrush(ColorTextTop), OperatorX, TextY)
+                G.DrawString(Ora, TopFont, New SolidBrush(ColorTextTop), OraRect.X, TextY)
+                GSet.DrawString(Operatore, TopFont, New SolidBrush(Color.White), OperatorX, TextY)
+                GSet.DrawString(Ora, TopFont, New SolidBrush(Color.White), OraRect.X, TextY)
+            End Using
+            If TopBarBMP IsNot Nothing Then TopBarBMP.Dispose()
+            If TopBarBMPSet IsNot Nothing Then TopBarBMPSet.Dispose()
+            TopBarBMP = NewBar
+            TopBarBMPSet = NewBarSet
+            UpdateTopBar = Now
+        Catch ex As Exception
+            If Debug Then Utils.WriteLog("Phone SetAndDrawTopIcons Error: " & ex.Message)
+        End Try
+    End Sub
 
 End Module

@@ -76,7 +76,13 @@ Public Declare Function BitBlt Lib "coredll.dll" _
         Try
             Dim gx2 As Graphics = Graphics.FromImage(bmp)
             ' SRCCOPY copies the source pixels unchanged, with no blending.
-            BitBlt(gx2.GetHdc(), 0, 0, rect.Width, rect.Height, gx.GetHdc(), rect.Left, rect.Top, SRCCOPY)
+            Dim hdcDest As IntPtr = gx2.GetHdc(), hdcSrc As IntPtr = gx.GetHdc()
+            Try
+                BitBlt(hdcDest, 0, 0, rect.Width, rect.Height, hdcSrc, rect.Left, rect.Top, SRCCOPY)
+            Finally
+                gx2.ReleaseHdc(hdcDest)
+                gx.ReleaseHdc(hdcSrc)
+            End Try
             gx2.Dispose()
         Catch ex As Exception
             If Config.Debug Then WriteLog("Utils GetScreenshot Error: " & ex.Message)
@@ -182,10 +188,12 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                     ' With AlphaFormat 0, the constant alpha applies to every pixel and the
                     ' bitmap's own alpha channel is not used. A value of 128 blends the image
                     ' roughly half over what is already drawn.
-                    AlphaBlend(hdcScreen, x, y, image.Width, image.Height, hdcMask, 0, 0, image.Width, image.Height, bf)
-
-                    gx.ReleaseHdc(hdcScreen)
-                    gMask.ReleaseHdc(hdcMask)
+                    Try
+                        AlphaBlend(hdcScreen, x, y, image.Width, image.Height, hdcMask, 0, 0, image.Width, image.Height, bf)
+                    Finally
+                        gx.ReleaseHdc(hdcScreen)
+                        gMask.ReleaseHdc(hdcMask)
+                    End Try
                 End Using
             End If
         Catch ex As Exception

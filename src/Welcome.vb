@@ -174,5 +174,26 @@ Partial Public Class Welcome
             If Config.Debug Then Utils.WriteLog("Welcome MoveMyImages Error: " + ex.Message)
         End Try
     End Function
+
+    ''' <summary>
+    ''' The fifteen images start from the four corners and fly to a grid of five columns below the
+    ''' title and the credit.
+    ''' </summary>
+    Private Sub Welcome_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+        Dim ScreenWidth As Integer = Screen.PrimaryScreen.Bounds.Width
+        Dim ScreenHeight As Integer = Screen.PrimaryScreen.Bounds.Height
+        By = My.Resources.WBy
+        WiFonz = My.Resources.WiFonz
+        Dim ColWidth As Integer = ScreenWidth \ 5
+        For intI As Integer = 0 To arIco.Length - 1
+            arPosIco(intI) = New Point((intI Mod 5) * ColWidth + (ColWidth - WImm(intI).Width) \ 2, _
+                120 * Config.Scala + (intI \ 5) * (WImm(intI).Height + 4 * Config.Scala))
+            Dim StartPos As New Point(IIf(intI Mod 2 = 0, -WImm(intI).Width, ScreenWidth), IIf((intI \ 2) Mod 2 = 0, -WImm(intI).Height, ScreenHeight))
+            arIco(intI) = New drateTixButton("W" & (intI + 1), Me, StartPos, WImm(intI))
+        Next
+        tmrPaint = New Windows.Forms.Timer
+        tmrPaint.Interval = 50
+        tmrPaint.Enabled = True
+    End Sub
 #End Region
 End Class

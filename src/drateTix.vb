@@ -58,6 +58,201 @@ Public Class drateTix
         Application.Run(My.Forms.drateTix)
     End Sub
 
+    ''' <summary>
+    ''' Sets up the home screen: at the start (and when a caller sets Start) it loads the language,
+    ''' the settings and the pages, then on every call it builds the buttons of the page to show
+    ''' and of the dock.
+    ''' </summary>
+    Private Sub drateTix_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            Dim DW As Integer = Screen.PrimaryScreen.Bounds.Width
+            Dim DH As Integer = Screen.PrimaryScreen.Bounds.Height
+
+            If tmrStat Is Nothing Then 'Appena avviato
+                Start = True
+                Welcome = True
+                OpenTransp = 0
+                CloseTransp = 255
+                Using GR As Graphics = CreateGraphics()
+                    Config.Scala = CByte(Math.Max(1, GR.DpiX \ 96))
+                End Using
+                Config.TopFont = New Font("Tahoma", 8, FontStyle.Bold)
+                Config.IcoFont = New Font("Tahoma", 7, FontStyle.Regular)
+                Config.AlertFont = New Font("Tahoma", 7, FontStyle.Bold)
+                WallIcons = New List(Of Bitmap)
+                WallIconsX = DW
+                WallIconsNextX = 0
+                Config.WindowsBack = GetScreenshot(CreateGraphics, Screen.PrimaryScreen.Bounds)
+                tmrStat = New Timer
+                tmrStat.Interval = 1000
+                tmrStat.Enabled = True
+            End If
+
+            If Start Then
+                LoadLanguage()
+                LoadSettings("")
+                LoadAllPages()
+                PrevWidth = SystemState.DisplayRotation
+                Start = False
+            End If
+
+            Using GR As Graphics = CreateGraphics()
+                Config.IconTextSize = GR.MeasureString("Ag", Config.IcoFont)
+            End Using
+            Phone.SetAndDrawTopIcons(Me)
+            SetBackGround()
+
+            ViewPage = Config.NewPage
+            IcoSel = -1
+            BotIcoSel = -1
+
+            'Posizioni delle icone, in verticale e in orizzontale
+            Dim PosIcoY As Integer = CInt(Phone.TopTextSize.Height + 13 * Config.Scala)
+            Dim WidthP As Integer = Math.Min(DW, DH), WidthL As Integer = Math.Max(DW, DH)
+            Dim NIcos As Integer = Config.ColPages(ViewPage - 1).NIcos
+            ReDim IcosPosP(NIcos), IcosPosL(NIcos)
+            Dim DistP As Integer = CInt((WidthP - (Config.NumIcoP * Config.DimLargIco)) / Config.NumIcoP)
+            Dim DistL As Integer = CInt((WidthL - (Config.NumIcoL * Config.DimLargIco)) / Config.NumIcoL)
+            Dim YP As Integer = PosIcoY, YL As Integer = PosIcoY
+            For B As Integer = 0 To NIcos
+                IcosPosP(B) = New Point(CInt(DistP / 2) + (B Mod Config.NumIcoP) * (Config.DimLargIco + DistP), YP)
+                IcosPosL(B) = New Point(CInt(DistL / 2) + (B Mod Config.NumIcoL) * (Config.DimLargIco + DistL), YL)
+                If (B + 1) Mod Config.NumIcoP = 0 Then YP = CInt(YP + (Config.DimAltIco + Config.IconTextSize.Height + 10))
+                If (B + 1) Mod Config.NumIcoL = 0 Then YL = CInt(YL + (Config.DimAltIco + Config.IconTextSize.Height + 6))
+            Next
+
+            Dim Landscape As Boolean = (SystemState.DisplayRotation = 90 Or SystemState.DisplayRotation = 270)
+            MyImms = New List(Of drateTixButton)
+            With Config.ColPages(ViewPage - 1)
+                For B As Integer = 0 To NIcos
+                    MyImms.Add(NewIcon(.Names(B), .Icos(B), .IcosPush(B), IIf(Landscape, IcosPosL(B), IcosPosP(B))))
+                Next
+            End With
+
+            Dim BottomY As Integer = DH
+            If Config.NumIcoBottom >= 0 Then
+                Dim NBottom As Integer = Config.NumIcoBottom + 1
+                Dim BotOffset As Integer = CInt(Config.DimAltIco + Config.IconTextSize.Height + 5 * Config.Scala)
+                DistLargIcoP = (WidthP - NBottom * Config.DimLargIco) \ NBottom
+                DistLargIcoL = (WidthL - NBottom * Config.DimLargIco) \ NBottom
+                MargLatP = DistLargIcoP \ 2
+                MargLatL = DistLargIcoL \ 2
+                ReDim BottomPosP(NBottom - 1), BottomPosL(NBottom - 1)
+                MyBottomImms = New List(Of drateTixButton)
+                With Config.BottomColIcos(0)
+                    For B As Integer = 0 To NBottom - 1
+                        BottomPosP(B) = New Point(MargLatP + B * (Config.DimLargIco + DistLargIcoP), WidthL - BotOffset)
+                        BottomPosL(B) = New Point(MargLatL + B * (Config.DimLargIco + DistLargIcoL), WidthP - BotOffset)
+                        MyBottomImms.Add(NewIcon(.Names(B), .Icos(B), .IcosPush(B), IIf(Landscape, BottomPosL(B), BottomPosP(B))))
+                    Next
+                End With
+                BottomY = DH - Config.BottomBar.Height
+            Else
+                MyBottomImms = Nothing
+            End If
+            AreaMoves = New Rectangle(0, PosIcoY, DW, BottomY - PosIcoY)
+
+            DrawWallIcons(SystemState.DisplayRotation)
+            LoadPage = True
+            Invalidate()
+        Catch ex As Exception
+            If Config.Debug Then WriteLog("drateTix Load Error: " + ex.Message)
+        End Try
+    End Sub
+
+    Private Function NewIcon(ByVal Name As String, ByVal Ico As Bitmap, ByVal IcoPush As Bitmap, ByVal Pos As Point) As drateTixButton
+        NewIcon = New drateTixButton(Name, Me, Pos, Ico)
+        NewIcon.ImageDown = IcoPush
+        NewIcon.Width = Config.DimLargIco
+        NewIcon.Height = Config.DimAltIco
+        NewIcon.Transparent = True
+    End Function
+
+    ''' <summary>
+    ''' Config.Back gets the wallpaper of the current rotation, or the back colour, and
+    ''' Config.drateTixMain a new bitmap the size of the screen.
+    ''' </summary>
+    Private Sub SetBackGround()
+        Try
+            Dim DW As Integer = Screen.PrimaryScreen.Bounds.Width
+            Dim DH As Integer = Screen.PrimaryScreen.Bounds.Height
+            Dim PathWall As String = Config.PathWallP, WallFit As Boolean = Config.WallFitP
+            If SystemState.DisplayRotation = 90 Or SystemState.DisplayRotation = 270 Then
+                PathWall = Config.PathWallL
+                WallFit = Config.WallFitL
+            End If
+
+            If Config.Back IsNot Nothing Then Config.Back.Dispose()
+            Config.Back = New Bitmap(DW, DH)
+            WallBackImage = PathWall <> String.Empty AndAlso File.Exists(PathWall)
+            Using GR As Graphics = Graphics.FromImage(Config.Back)
+                GR.Clear(Config.BackCol)
+                If WallBackImage Then
+                    Using Wall As New Bitmap(PathWall)
+                        If WallFit Then
+                            GR.DrawImage(Wall, 0, 0, DW, DH)
+                        Else
+                            GR.DrawImage(Wall, 0, 0, Wall.Width, Wall.Height)
+                        End If
+                    End Using
+                End If
+            End Using
+
+            If Config.drateTixMain IsNot Nothing Then Config.drateTixMain.Dispose()
+            Config.drateTixMain = New Bitmap(DW, DH)
+        Catch ex As Exception
+            If Config.Debug Then WriteLog("drateTix SetBackGround Error: " + ex.Message)
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Dials the number in FileName for a contact; otherwise starts a web address, a control panel
+    ''' or an existing file (also under \Windows\) with its arguments, zooming it open when asked.
+    ''' </summary>
+    Private Sub StartProgram(ByVal FileName As String, ByVal Args As String, ByVal Animation As Boolean, ByVal Contact As Boolean)
+        Try
+            If Contact Then
+                Dim Tel As New Microsoft.WindowsMobile.Telephony.Phone
+                Tel.Talk(FileName)
+                Exit Sub
+            End If
+
+            If Not (FileName.StartsWith("http://") Or FileName.StartsWith("https://") Or FileName.StartsWith("ctlpnl") Or File.Exists(FileName)) Then
+                If Not File.Exists("\windows\" & FileName) Then
+                    MessageBox.Show(FileName & " - " & Config.Message_StartProgramError, Config.Message_Error, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
+                    Exit Sub
+                End If
+                FileName = "\windows\" & FileName
+            End If
+
+            If Animation And Config.Animation = "Slide" Then
+                Dim DW As Integer = Screen.PrimaryScreen.Bounds.Width
+                Dim DH As Integer = Screen.PrimaryScreen.Bounds.Height
+                OpenComBmp = New Bitmap(DW, DH)
+                Using GR As Graphics = Graphics.FromImage(OpenComBmp)
+                    GR.Clear(Color.Black)
+                End Using
+                OpenComRect = New Rectangle(DW \ 2, DH \ 2, 0, 0)
+                OpenCom = True
+                Redraw(ClientRectangle)
+                OpenCom = False
+                CloseComBmp = OpenComBmp
+                CloseComRect = New Rectangle(0, 0, DW, DH)
+                CloseCom = True
+            End If
+
+            Process.Start(FileName, Args)
+        Catch ex As Exception
+            MessageBox.Show(FileName & " - " & Config.Message_StartProgramError, Config.Message_Error, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
+            If Config.Debug Then WriteLog("drateTix StartProgram Error: " + ex.Message)
+        End Try
+    End Sub
+
+    Private Sub drateTix_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
+        MouseStart = New Point(e.X, e.Y)
+        MouseMoveDone = False
+    End Sub
+
     Private Sub SetBallons()
         Try
             NumCalls = 0
@@ -592,7 +787,7 @@ Public Class drateTix
         'Remove Background
     End Sub
 
-    Private Sub drateTix_Closed(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub drateTix_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         Try
             If Config.Debug Then WriteLog("Clean Memory")
             Application.DoEvents()
@@ -605,7 +800,7 @@ Public Class drateTix
         End Try
     End Sub
 
-    Private Sub drateTix_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub drateTix_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Click
         Try
             If MouseMoveDone Or LoadPage Or SettingsOpened Then Exit Sub
 
@@ -688,7 +883,7 @@ Public Class drateTix
         End Try
     End Sub
 
-    Private Sub drateTix_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub drateTix_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles MyBase.KeyDown
         Try
             If Config.Debug Then WriteLog("drateTix_KeyDown: Key=" + e.KeyData.ToString + "(" & e.KeyValue & ")")
 
@@ -1578,7 +1773,7 @@ Public Class drateTix
         End Try
     End Sub
 
-    Private Sub drateTix_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub drateTix_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         Try
             If MouseMoveDone Or LoadPage Or SettingsOpened Then Exit Sub
 

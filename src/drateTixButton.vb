@@ -77,10 +77,13 @@ Public Class drateTixButton
         End Set
     End Property
 
-    Public ReadOnly Property Image() As Bitmap
+    Public Property Image() As Bitmap
         Get
             Return m_image
         End Get
+        Set(ByVal value As Bitmap)
+            m_image = value
+        End Set
     End Property
 
 
@@ -120,16 +123,24 @@ Public Class drateTixButton
         End Set
     End Property
 
-    Public ReadOnly Property Width() As Integer
+    Public Property Width() As Integer
         Get
             Return m_Width
         End Get
+        Set(ByVal value As Integer)
+            m_Width = value
+            m_clientArea.Width = value
+        End Set
     End Property
 
-    Public ReadOnly Property Height() As Integer
+    Public Property Height() As Integer
         Get
             Return m_Height
         End Get
+        Set(ByVal value As Integer)
+            m_Height = value
+            m_clientArea.Height = value
+        End Set
     End Property
 
 
@@ -146,6 +157,30 @@ Public Class drateTixButton
     End Property
 
 #End Region
+
+    Public Sub New(ByVal name As String)
+        m_Name = name
+        m_Enabled = True
+        m_Visible = True
+    End Sub
+
+    ''' <summary>
+    ''' The button takes the size of its image.
+    ''' </summary>
+    Public Sub New(ByVal name As String, ByVal owner As Form, ByVal position As Point, ByVal image As Bitmap)
+        Me.New(name)
+        m_owner = owner
+        m_image = image
+        SetPos(position)
+        Width = image.Width
+        Height = image.Height
+    End Sub
+
+    Public Sub SetPos(ByVal position As Point)
+        m_X = position.X
+        m_Y = position.Y
+        m_clientArea.Location = position
+    End Sub
 
     Public Property Pushed() As Boolean
         Get

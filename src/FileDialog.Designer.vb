@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class SearchFile
+Partial Class FileDialog
     Inherits System.Windows.Forms.Form
 
     Private components As System.ComponentModel.IContainer
@@ -22,7 +22,7 @@ Partial Class SearchFile
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(SearchFile))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(FileDialog))
         Me.lvFiles = New System.Windows.Forms.ListView
         Me.imgFiles = New System.Windows.Forms.ImageList
         Me.tmrSearch = New System.Windows.Forms.Timer
@@ -69,7 +69,7 @@ Partial Class SearchFile
         '
         Me.miApri.Text = "Apri"
         '
-        'SearchFile
+        'FileDialog
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
@@ -77,7 +77,7 @@ Partial Class SearchFile
         Me.ClientSize = New System.Drawing.Size(240, 320)
         Me.Controls.Add(Me.lvFiles)
         Me.Location = New System.Drawing.Point(0, 0)
-        Me.Name = "SearchFile"
+        Me.Name = "FileDialog"
         Me.Text = "Search File"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
         Me.ResumeLayout(False)

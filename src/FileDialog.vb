@@ -4,7 +4,7 @@ Imports System.IO
 ''' Full-screen picker. After it closes, an empty Filename means cancelled; otherwise it holds the
 ''' full path of the chosen file.
 ''' </summary>
-Public Class SearchFile
+Public Class FileDialog
 
     ''' <summary>
     ''' PathOut always ends with "\"; the folder navigation and the path building for files rely on
@@ -13,10 +13,12 @@ Public Class SearchFile
     Public PathOut As String = "\"
     Public Filename As String
     Public Exts As String
-    Public FileTypes As String
+    Public Title1 As String = Config.Title_SearchFile
+    Public Title2 As String
+    Public Save As Boolean
 
-    Public btnOk As New MyImageButton("Ok", Me, New Point(5, 27), Phone.Ok)
-    Public btnCancel As New MyImageButton("Cancel", Me, New Point(Me.Width - Phone.Cancel.Width - 5, 27), Phone.Cancel)
+    Public btnOk As New drateTixButton("Ok", Me, New Point(5, 27), Config.Ok)
+    Public btnCancel As New drateTixButton("Cancel", Me, New Point(Me.Width - Config.Cancel.Width - 5, 27), Config.Cancel)
 
     Public Sub New()
         MyBase.New()
@@ -34,43 +36,43 @@ Public Class SearchFile
         Using bmp As New Bitmap(Me.Width, Me.Height)
             Using g As Graphics = Graphics.FromImage(bmp)
 
-                g.FillRectangle(Phone.BackSet, 0, 0, Me.Width, Me.Height)
+                g.FillRectangle(Config.BackSet, 0, 0, Me.Width, Me.Height)
 
                 Dim titleFont As New Font("Tahoma", 12, FontStyle.Bold)
-                Dim titleSize As SizeF = g.MeasureString("Search a file", titleFont)
+                Dim titleSize As SizeF = g.MeasureString(Title1, titleFont)
                 ' Centres the title in the gap between Ok and Cancel. With Ok ending at 45, Cancel
                 ' starting at 195 and a title 100 wide: 150 / 2 - 50 + 45 = 70.
                 Dim posx As Integer = CInt((btnCancel.X - (btnOk.X + btnOk.Width)) / 2 - titleSize.Width / 2 + (btnOk.X + btnOk.Width))
 
                 ' With a file type line, the title moves up so both lines fit above the path.
-                If FileTypes <> String.Empty Then
+                If Title2 <> String.Empty Then
                     'String Shadow
-                    g.DrawString("Search a file", titleFont, New SolidBrush(Color.Black), posx, 39 - titleSize.Height)
+                    g.DrawString(Title1, titleFont, New SolidBrush(Color.Black), posx, 39 - titleSize.Height)
 
                     'String
-                    g.DrawString("Search a file", titleFont, New SolidBrush(Color.White), posx, 40 - titleSize.Height)
+                    g.DrawString(Title1, titleFont, New SolidBrush(Color.White), posx, 40 - titleSize.Height)
 
                     'fileTypes
-                    Dim sizeof As SizeF = g.MeasureString(FileTypes, titleFont)
+                    Dim sizeof As SizeF = g.MeasureString(Title2, titleFont)
                     Dim posxo As Integer = CInt((btnCancel.X - (btnOk.X + btnOk.Width)) / 2 - sizeof.Width / 2 + (btnOk.X + btnOk.Width))
                     'String Shadow
-                    g.DrawString(FileTypes, titleFont, New SolidBrush(Color.Black), posxo, 59 - sizeof.Height)
+                    g.DrawString(Title2, titleFont, New SolidBrush(Color.Black), posxo, 59 - sizeof.Height)
 
                     'String
-                    g.DrawString(FileTypes, titleFont, New SolidBrush(Color.White), posxo, 60 - sizeof.Height)
+                    g.DrawString(Title2, titleFont, New SolidBrush(Color.White), posxo, 60 - sizeof.Height)
                     'fine filetypes
                 Else
                     'String Shadow
-                    g.DrawString("Search a file", titleFont, New SolidBrush(Color.Black), posx, 50 - titleSize.Height)
+                    g.DrawString(Title1, titleFont, New SolidBrush(Color.Black), posx, 50 - titleSize.Height)
 
                     'String
-                    g.DrawString("Search a file", titleFont, New SolidBrush(Color.White), posx, 51 - titleSize.Height)
+                    g.DrawString(Title1, titleFont, New SolidBrush(Color.White), posx, 51 - titleSize.Height)
                 End If
 
                 btnOk.Paint(g)
                 btnCancel.Paint(g)
 
-                Phone.DrawTopBar(g, Me, True)
+                g.DrawImage(Phone.TopBarBMPSet, 0, 0)
 
                 'stampa del percorso
                 Dim fo As New Font("Tahoma", 9, FontStyle.Bold)
@@ -96,12 +98,16 @@ Public Class SearchFile
         End Using
     End Sub
 
+    Public Sub Redraw(ByVal Area As Rectangle)
+        Me.OnPaint(New PaintEventArgs(Me.CreateGraphics, Area))
+    End Sub
+
     Private Sub tmrSearch_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrSearch.Tick
         'aggiorna la schermata
-        Phone.SetTopIconsSet(Me)
+        Phone.SetAndDrawTopIcons(Me)
 
         ' Only the top bar strip is repainted on each tick.
-        Me.Invalidate(New Rectangle(0, 0, Me.Width, Phone.topBar.Height))
+        Me.Invalidate(New Rectangle(0, 0, Me.Width, Phone.TopBarBMPSet.Height))
     End Sub
 
     Private Sub SearchFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Click
@@ -130,8 +136,8 @@ Public Class SearchFile
     End Sub
 
     Private Sub SearchFile_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        btnOk.ImageDown = Phone.Ok_Push
-        btnCancel.ImageDown = Phone.Cancel_Push
+        btnOk.ImageDown = Config.Ok_Push
+        btnCancel.ImageDown = Config.Cancel_Push
 
         lvFiles.Focus()
         ListDirectory(PathOut, lvFiles)
@@ -139,7 +145,7 @@ Public Class SearchFile
 
     Private Sub GetColor_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Cancel sits against the right edge, so its position follows the width.
-        btnCancel.SetPos(New Point(Me.Width - Phone.Cancel.Width - 5, 27))
+        btnCancel.SetPos(New Point(Me.Width - Config.Cancel.Width - 5, 27))
         tmrSearch_Tick(sender, e)
     End Sub
 
