@@ -123,7 +123,9 @@ Namespace Global.Microsoft.WindowsMobile.Status
             Get
                 Dim caption As String = String.Empty
                 If Form.ActiveForm IsNot Nothing Then caption = Form.ActiveForm.Text
-                Return CStr(Read("ActiveApplication", caption & Chr(27) & Global.System.Reflection.Assembly.GetEntryAssembly().GetName().Name))
+                Dim Program As Global.System.Reflection.Assembly = Global.System.Reflection.Assembly.GetEntryAssembly()
+                If Program Is Nothing Then Program = Global.System.Reflection.Assembly.GetExecutingAssembly()
+                Return CStr(Read("ActiveApplication", caption & Chr(27) & Program.GetName().Name))
             End Get
         End Property
 

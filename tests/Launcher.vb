@@ -1,13 +1,96 @@
+Imports System.Reflection
+Imports Microsoft.Win32
+
 ''' <summary>
-''' Test helpers: a clean registry with the defaults loaded, as the launcher has them at its start.
+''' Test helpers: a clean registry with the defaults loaded, and the launcher's form shown the way
+''' the program starts it, with its private state read through reflection.
 ''' </summary>
 Public Module Launcher
+
+    Public Const StateKey As String = "System\State"
 
     Public Sub FreshSettings()
         Config.Scala = 1
         DelMyReg()
+        Registry.LocalMachine.CreateSubKey(StateKey).Close()
+        Registry.LocalMachine.DeleteSubKeyTree(StateKey)
         LoadSettings("")
         LoadAllPages()
     End Sub
 
+    Public Sub SetState(ByVal Name As String, ByVal Value As Object)
+        Registry.SetValue("HKEY_LOCAL_MACHINE\" & StateKey, Name, Value)
+    End Sub
+
+    ''' <summary>
+    ''' Starts the launcher with the settings given as name/value pairs in the registry, and no
+    ''' welcome animation.
+    ''' </summary>
+    Public Function Start(ByVal ParamArray Settings() As String) As TestLauncher
+        FreshSettings()
+        SetMyReg("ViewWelcome", "False")
+        For i As Integer = 0 To Settings.Length - 1 Step 2
+            SetMyReg(Settings(i), Settings(i + 1))
+        Next
+        Dim L As New TestLauncher
+        L.Show()
+        L.Settle()
+        Return L
+    End Function
+
 End Module
+
+Public Class TestLauncher
+    Inherits drateTix
+
+    Public Sub Settle()
+        For i As Integer = 1 To 3
+            Refresh()
+            Application.DoEvents()
+        Next
+    End Sub
+
+    Public Sub Press(ByVal Key As Keys)
+        OnKeyDown(New KeyEventArgs(Key))
+        Settle()
+    End Sub
+
+    Public Sub Swipe(ByVal FromX As Integer, ByVal ToX As Integer, ByVal Y As Integer)
+        OnMouseDown(New MouseEventArgs(MouseButtons.Left, 1, FromX, Y, 0))
+        OnMouseMove(New MouseEventArgs(MouseButtons.Left, 0, ToX, Y, 0))
+        Settle()
+    End Sub
+
+    Public Function Field(ByVal Name As String) As Object
+        Dim F As FieldInfo = GetType(drateTix).GetField(Name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        If F Is Nothing Then F = GetType(drateTix).GetField("_" & Name, BindingFlags.NonPublic Or BindingFlags.Instance)
+        Return F.GetValue(Me)
+    End Function
+
+    Public Function Invoke(ByVal Name As String, ByVal ParamArray Args() As Object) As Object
+        Return GetType(drateTix).GetMethod(Name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Me, Args)
+    End Function
+
+    Public Sub Tick()
+        Invoke("tmrStat_Tick", Me, EventArgs.Empty)
+        Settle()
+    End Sub
+
+    Public ReadOnly Property Icons() As List(Of drateTixButton)
+        Get
+            Return Field("MyImms")
+        End Get
+    End Property
+
+    Public ReadOnly Property DockIcons() As List(Of drateTixButton)
+        Get
+            Return Field("MyBottomImms")
+        End Get
+    End Property
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then CType(Field("tmrStat"), Timer).Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
+End Class
