@@ -92,6 +92,20 @@ Public Class drateTix
                 LoadLanguage()
                 LoadSettings("")
                 LoadAllPages()
+                miNewIcon.Text = Config.Menu_AddNewIcon
+                miOpenSettings.Text = Config.Menu_OpenSettings
+                miStatus.Text = Config.Menu_PhoneStatus
+                miSystemInfo.Text = Config.Menu_SystemInfo
+                miThemes.Text = Config.Menu_Themes
+                miThemeLoad.Text = Config.Menu_Load
+                miThemeSave.Text = Config.Menu_Save
+                miDefaultSettings.Text = Config.Menu_DefaultSettings
+                miWelcome.Text = Config.Menu_Welcome
+                miDonation.Text = Config.Menu_Donation
+                miWebsite.Text = Config.Menu_Website
+                miAbout.Text = Config.Menu_About
+                miMinimize.Text = Config.Menu_Minimize
+                miExit.Text = Config.Menu_Exit
                 PrevWidth = SystemState.DisplayRotation
                 Start = False
             End If
@@ -248,9 +262,18 @@ Public Class drateTix
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Back in front: the settings program or the minimized state is over.
+    ''' </summary>
+    Private Sub drateTix_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
+        SettingsOpened = False
+        Minimize = False
+    End Sub
+
     Private Sub drateTix_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         MouseStart = New Point(e.X, e.Y)
-        MouseMoveDone = False
+        'Il tasto destro apre il menu contestuale, non e' un tocco
+        MouseMoveDone = (e.Button = MouseButtons.Right)
     End Sub
 
     Private Sub SetBallons()

@@ -38,6 +38,37 @@ Public Module Launcher
         Return L
     End Function
 
+    ''' <summary>
+    ''' Runs Action while a timer hands every modal window it opens to Handle, once each, and
+    ''' returns the texts of the message boxes among them.
+    ''' </summary>
+    Public Function WithDialogs(ByVal Handle As Action(Of Form), ByVal Action As Action) As List(Of String)
+        Dim Texts As New List(Of String)
+        Dim Seen As New HashSet(Of Form)
+        Using T As New Timer
+            T.Interval = 100
+            AddHandler T.Tick, Sub()
+                                   For Each F As Form In Application.OpenForms.Cast(Of Form).ToArray
+                                       If F.Modal AndAlso F.Visible AndAlso Seen.Add(F) Then
+                                           Dim Text As FieldInfo = F.GetType.GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                           If Text IsNot Nothing Then Texts.Add(CStr(Text.GetValue(F)))
+                                           Handle(F)
+                                       End If
+                                   Next
+                               End Sub
+            T.Start()
+            Action()
+        End Using
+        Return Texts
+    End Function
+
+    ''' <summary>
+    ''' Runs Action answering each message box with Reply; returns their texts.
+    ''' </summary>
+    Public Function Answering(ByVal Reply As DialogResult, ByVal Action As Action) As List(Of String)
+        Return WithDialogs(Sub(F) F.DialogResult = Reply, Action)
+    End Function
+
 End Module
 
 Public Class TestLauncher
