@@ -178,4 +178,231 @@ Partial Public Class Settings
     Friend WithEvents PictureBox22 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox23 As System.Windows.Forms.PictureBox
     Friend WithEvents PictureBox24 As System.Windows.Forms.PictureBox
+
+    Public Sub New()
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' The settings program, started by the launcher's Open settings.
+    ''' </summary>
+    Public Shared Sub Main()
+        Config.Scala = 1
+        Config.TopFont = New Font("Tahoma", 8, FontStyle.Bold)
+        LoadLanguage()
+        LoadSettings("")
+        LoadAllPages()
+        Phone.SetAndDrawTopIcons(Nothing)
+        Application.Run(New Settings)
+    End Sub
+
+    Private Sub Settings_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            Me.Text = Config.Title_Settings
+            Dim Labels As New Dictionary(Of Control, String) From {
+                {lblBackground, Config.Label_lblBackground}, {Label4, Config.Label_lblPortrait}, {chkFitScreenP, Config.Label_chkFitScreenP},
+                {Label3, Config.Label_lblLandscape}, {chkFitScreenL, Config.Label_chkFitScreenL}, {btnBackColor, Config.Label_btnBackColor},
+                {lblBars, Config.Label_lblBars}, {btnTopBarCol, Config.Label_btnTopBarCol}, {btnTopTextCol, Config.Label_btnTopTextCol},
+                {Label5, Config.Label_lblTopTransp}, {Label6, Config.Label_lblBottomTransp}, {chkTopBarSettings, Config.Label_chkTopBarSettings},
+                {lblIcons, Config.Label_lblIcons}, {Label9, Config.Label_lblWidth}, {Label11, Config.Label_lblHeight},
+                {chkShowIcoNames, Config.Label_chkShowIcoNames}, {btnIcosColor, Config.Label_btnIcosColor}, {btnShadow, Config.Label_btnShadow},
+                {chkIconPushed, Config.Label_chkIconPushed}, {chkVisDay, Config.Label_chkVisDay}, {chkVisNDay, Config.Label_chkVisNDay},
+                {Label20, Config.Label_lblIconsRowP}, {Label21, Config.Label_lblIconsRowL}, {Label22, Config.Label_lblNIconsBottom},
+                {lblPages, Config.Label_lblPages}, {Label7, Config.Label_lblTotlaNPages}, {Label8, Config.Label_lblSelectPage},
+                {Label10, Config.Label_lblIconsXPage}, {lblGestures, Config.Label_lblGestures}, {chkGestMinimize, Config.Label_chkGestMinimize},
+                {chkGestSettings, Config.Label_chkGestSettings}, {lblNotifications, Config.Label_lblNotifications}, {chkCalls, Config.Label_chkCalls},
+                {chkSMS, Config.Label_chkSMS}, {chkMMS, Config.Label_chkMMS}, {chkEmail, Config.Label_chkEmail},
+                {chkVoiceMail, Config.Label_chkVoiceMail}, {chkTasks, Config.Label_chkTasks}, {chkCalend, Config.Label_chkCalend},
+                {Label19, Config.Label_lblDaysCalendar}, {lblVarOptions, Config.Label_lblVarOptions}, {chkWinStartup, Config.Label_chkWinStartup},
+                {Label1, Config.Label_lblStartSound}, {chkViewWelcome, Config.Label_chkViewWelcome}, {chkRequestExit, Config.Label_chkRequestExit},
+                {chkFadeIn, Config.Label_chkFadeInOut}, {Label12, Config.Label_lblAnimation}, {chkFadeOut, Config.Label_chkFadeSlides},
+                {Label15, Config.Label_lblSpeedSlide}}
+            For Each Label As KeyValuePair(Of Control, String) In Labels
+                Label.Key.Text = Label.Value
+            Next
+
+            btnBrowseP.Image = Config.Browse
+            btnBrowseL.Image = Config.Browse
+            btnBrowseSound.Image = Config.Browse
+            btnDelP.Image = Config.Delete
+            btnDelL.Image = Config.Delete
+            btnDelSound.Image = Config.Delete
+
+            txtWallP.Text = Config.PathWallP
+            txtWallL.Text = Config.PathWallL
+            chkFitScreenP.Checked = Config.WallFitP
+            chkFitScreenL.Checked = Config.WallFitL
+            pcbBackColor.BackColor = Config.BackCol
+            pcbTopBarCol.BackColor = Config.ColorTopBar
+            pcbTopTextCol.BackColor = Config.ColorTextTop
+            pcbIcosColor.BackColor = Config.ColorNameIcos
+            pcbIcosShadowColor.BackColor = Config.ShadowNameIcos
+            tbTopBarTransp.Value = Config.TopBarTransp
+            tbBottomBarTransp.Value = Config.BottomBarTransp
+            chkTopBarSettings.Checked = Config.TopBarSettings
+            txtDimLargIco.Value = Config.DimLargIco
+            txtDimAltIco.Value = Config.DimAltIco
+            chkShowIcoNames.Checked = Config.ShowNameIcos
+            chkIconPushed.Checked = Config.PushIcons
+            chkVisDay.Checked = Config.VisDay
+            chkVisNDay.Checked = Config.VisNDay
+            nudNumIcoP.Value = Config.NumIcoP
+            nudNumIcoL.Value = Config.NumIcoL
+            nudNumIcoBottom.Value = Config.NumIcoBottom + 1
+            txtNPages.Value = Config.NPages
+            txtNPages_ValueChanged(sender, e)
+            chkGestMinimize.Checked = Config.GestMinimize
+            chkGestSettings.Checked = Config.GestSettings
+            chkCalls.Checked = Config.ViewNumCalls
+            chkSMS.Checked = Config.ViewNumSMS
+            chkMMS.Checked = Config.ViewNumMMS
+            chkEmail.Checked = Config.ViewNumEmail
+            chkVoiceMail.Checked = Config.ViewNumVoiceMail
+            chkTasks.Checked = Config.ViewNumTasks
+            chkCalend.Checked = Config.ViewNumCalend
+            nudDaysCalend.Value = Config.CalendarDays
+            chkWinStartup.Checked = Config.WinStartup
+            txtStartSound.Text = Config.StartSound
+            chkViewWelcome.Checked = Config.ViewWelcome
+            chkRequestExit.Checked = Config.RequestExit
+            chkFadeIn.Checked = Config.FadeInOut
+            chkFadeOut.Checked = Config.FadeSlides
+            cmbAnimation.Text = Config.Animation
+            tbVelSlide.Value = Config.VelSlide
+        Catch ex As Exception
+            If Config.Debug Then WriteLog("Settings Load Error: " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub btnColor_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBackColor.Click, btnTopBarCol.Click, btnTopTextCol.Click, btnIcosColor.Click, btnShadow.Click
+        Try
+            Dim pcb As PictureBox = pcbBackColor
+            If sender Is btnTopBarCol Then pcb = pcbTopBarCol
+            If sender Is btnTopTextCol Then pcb = pcbTopTextCol
+            If sender Is btnIcosColor Then pcb = pcbIcosColor
+            If sender Is btnShadow Then pcb = pcbIcosShadowColor
+            Using Picker As New GetColor
+                Picker.tbR.Value = pcb.BackColor.R
+                Picker.tbG.Value = pcb.BackColor.G
+                Picker.tbB.Value = pcb.BackColor.B
+                Picker.Col = pcb.BackColor
+                Picker.ShowDialog()
+                pcb.BackColor = Picker.Col
+            End Using
+        Catch ex As Exception
+            If Config.Debug Then WriteLog("Settings btnColor_Click Error: " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub btnBrowse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnBrowseP.Click, btnBrowseL.Click, btnBrowseSound.Click
+        Try
+            If sender Is btnBrowseP Then
+                OpenFile(Me, "*.jpg|*.gif|*.png|*.jpeg|*.bmp", Config.Title_SearchImage, Config.Title_ForPort, txtWallP.Text, Config.PathOutImm)
+            ElseIf sender Is btnBrowseL Then
+                OpenFile(Me, "*.jpg|*.gif|*.png|*.jpeg|*.bmp", Config.Title_SearchImage, Config.Title_ForLand, txtWallL.Text, Config.PathOutImm)
+            Else
+                OpenFile(Me, "*.wav", Config.Title_SearchSound, Config.Title_ForStartUp, txtStartSound.Text, Config.PathOutWav)
+            End If
+        Catch ex As Exception
+            If Config.Debug Then WriteLog("Settings btnBrowse_Click Error: " & ex.Message)
+        End Try
+    End Sub
+
+    Private Sub btnDel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelP.Click, btnDelL.Click, btnDelSound.Click
+        If sender Is btnDelP Then txtWallP.Text = String.Empty
+        If sender Is btnDelL Then txtWallL.Text = String.Empty
+        If sender Is btnDelSound Then txtStartSound.Text = String.Empty
+    End Sub
+
+    ''' <summary>
+    ''' NIcosPage follows the number of pages (a new page gets the default 11, that is 12 icons), and
+    ''' cmbPage lists the page numbers.
+    ''' </summary>
+    Private Sub txtNPages_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNPages.ValueChanged
+        Dim Pages As Integer = CInt(txtNPages.Value)
+        Dim Before As Integer = Config.NIcosPage.Length
+        ReDim Preserve Config.NIcosPage(Pages - 1)
+        For num As Integer = Before To Pages - 1
+            Config.NIcosPage(num) = 11
+        Next
+        cmbPage.Items.Clear()
+        For num As Integer = 1 To Pages
+            cmbPage.Items.Add(num.ToString)
+        Next
+        cmbPage.SelectedIndex = 0
+    End Sub
+
+    Private Sub cmbPage_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPage.SelectedIndexChanged
+        If cmbPage.SelectedIndex >= 0 Then txtIcosPage.Value = Config.NIcosPage(cmbPage.SelectedIndex) + 1
+    End Sub
+
+    Private Sub txtIcosPage_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIcosPage.ValueChanged
+        If cmbPage.SelectedIndex >= 0 Then Config.NIcosPage(cmbPage.SelectedIndex) = CInt(txtIcosPage.Value) - 1
+    End Sub
+
+    ''' <summary>
+    ''' After the confirmation, the files are checked, the controls copied into Config and saved, and
+    ''' SettingsSaved tells the launcher to reload.
+    ''' </summary>
+    Private Sub Settings_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
+        Try
+            If MessageBox.Show(Config.Message_ConfirmSave, Config.Message_RequestConfirm, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = System.Windows.Forms.DialogResult.No Then Exit Sub
+
+            Dim Checks As String()() = {New String() {txtWallP.Text, Config.Message_PortWall}, New String() {txtWallL.Text, Config.Message_LandWall}, New String() {txtStartSound.Text, Config.Message_StartSound}}
+            For Each Check As String() In Checks
+                If Check(0) <> String.Empty AndAlso Not IO.File.Exists(Check(0)) Then
+                    MessageBox.Show(Check(0) & " - " & Check(1), Config.Message_Error, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
+                    e.Cancel = True
+                    Exit Sub
+                End If
+            Next
+
+            Config.PathWallP = txtWallP.Text
+            Config.PathWallL = txtWallL.Text
+            Config.WallFitP = chkFitScreenP.Checked
+            Config.WallFitL = chkFitScreenL.Checked
+            Config.BackCol = pcbBackColor.BackColor
+            Config.ColorTopBar = pcbTopBarCol.BackColor
+            Config.ColorTextTop = pcbTopTextCol.BackColor
+            Config.ColorNameIcos = pcbIcosColor.BackColor
+            Config.ShadowNameIcos = pcbIcosShadowColor.BackColor
+            Config.TopBarTransp = tbTopBarTransp.Value
+            Config.BottomBarTransp = tbBottomBarTransp.Value
+            Config.TopBarSettings = chkTopBarSettings.Checked
+            Config.DimLargIco = CInt(txtDimLargIco.Value)
+            Config.DimAltIco = CInt(txtDimAltIco.Value)
+            Config.ShowNameIcos = chkShowIcoNames.Checked
+            Config.PushIcons = chkIconPushed.Checked
+            Config.VisDay = chkVisDay.Checked
+            Config.VisNDay = chkVisNDay.Checked
+            Config.NumIcoP = CInt(nudNumIcoP.Value)
+            Config.NumIcoL = CInt(nudNumIcoL.Value)
+            Config.NumIcoBottom = CInt(nudNumIcoBottom.Value) - 1
+            Config.NPages = CInt(txtNPages.Value)
+            Config.GestMinimize = chkGestMinimize.Checked
+            Config.GestSettings = chkGestSettings.Checked
+            Config.ViewNumCalls = chkCalls.Checked
+            Config.ViewNumSMS = chkSMS.Checked
+            Config.ViewNumMMS = chkMMS.Checked
+            Config.ViewNumEmail = chkEmail.Checked
+            Config.ViewNumVoiceMail = chkVoiceMail.Checked
+            Config.ViewNumTasks = chkTasks.Checked
+            Config.ViewNumCalend = chkCalend.Checked
+            Config.CalendarDays = CInt(nudDaysCalend.Value)
+            Config.WinStartup = chkWinStartup.Checked
+            Config.StartSound = txtStartSound.Text
+            Config.ViewWelcome = chkViewWelcome.Checked
+            Config.RequestExit = chkRequestExit.Checked
+            Config.FadeInOut = chkFadeIn.Checked
+            Config.FadeSlides = chkFadeOut.Checked
+            Config.Animation = cmbAnimation.Text
+            Config.VelSlide = tbVelSlide.Value
+
+            LoadAllPages()
+            SaveSettings("")
+            SetMyReg("SettingsSaved", "True")
+        Catch ex As Exception
+            If Config.Debug Then WriteLog("Settings Closing Error: " & ex.Message)
+        End Try
+    End Sub
 End Class

@@ -1318,9 +1318,9 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                     End If
                 End If
                 Select Case frmOrig.Name
-                    Case "drateTix"
-                        f = CType(frmOrig, drateTix)
-                        If Config.Animation = "Slide" Then
+                    Case "drateTix", "Settings"
+                        f = TryCast(frmOrig, drateTix)
+                        If Config.Animation = "Slide" AndAlso f IsNot Nothing Then
                             f.OpenSettings = True
                             fare.Redraw(fare.ClientRectangle)
                             If Not Config.BmpSettings Is Nothing Then
@@ -1344,7 +1344,7 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                             End If
                         End If
 
-                        If Config.Animation = "Slide" Then
+                        If Config.Animation = "Slide" AndAlso f IsNot Nothing Then
                             If Not Config.BmpSettings Is Nothing Then
                                 Config.BmpSettings.Dispose()
                             End If
