@@ -1085,6 +1085,30 @@ Public Declare Function BitBlt Lib "coredll.dll" _
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Mono keeps every registry key it has read in memory and never sees what another program
+    ''' writes there afterwards: this saves this program's own changes and drops those copies, so
+    ''' the next read comes from the registry's files. Where there is no such cache it does nothing.
+    ''' </summary>
+    Public Sub RefreshRegistry()
+        Try
+            Dim Handler As Type = GetType(Registry).Assembly.GetType("Microsoft.Win32.KeyHandler")
+            If Handler Is Nothing Then Exit Sub
+            Dim Flags As Reflection.BindingFlags = Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic
+            Dim Keys As Hashtable = CType(Handler.GetField("key_to_handler", Flags).GetValue(Nothing), Hashtable)
+            Dim Dirs As Hashtable = CType(Handler.GetField("dir_to_handler", Flags).GetValue(Nothing), Hashtable)
+            SyncLock Handler
+                For Each Key As Object In Dirs.Values
+                    Handler.GetMethod("Flush").Invoke(Key, Nothing)
+                Next
+                Keys.Clear()
+                Dirs.Clear()
+            End SyncLock
+        Catch ex As Exception
+            If Config.Debug Then WriteLog("Utils RefreshRegistry Error: " & ex.Message)
+        End Try
+    End Sub
+
     Public Sub DelMyReg()
         Try
             ' This removes the main key together with its Pages and BottomBar subkeys. If the key

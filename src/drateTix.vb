@@ -238,6 +238,7 @@ Public Class drateTix
                 End If
                 FileName = "\windows\" & FileName
             End If
+            If File.Exists(FileName) Then FileName = FileName.Replace("\"c, Path.DirectorySeparatorChar)
 
             If Animation And Config.Animation = "Slide" Then
                 Dim DW As Integer = Screen.PrimaryScreen.Bounds.Width
@@ -315,6 +316,7 @@ Public Class drateTix
 
     Private Sub tmrStat_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrStat.Tick
         Try
+            RefreshRegistry()
             If SystemState.ActiveApplication.Split(Chr(27))(1).ToLower = "dratetix" Then
                 If GetMyReg("SettingsSaved", "") = "True" Then
                     SetMyReg("SettingsSaved", "False", "")
