@@ -9,6 +9,7 @@ Partial Class FileDialog
     Friend WithEvents tmrSearch As System.Windows.Forms.Timer
     Friend WithEvents cmMenu As System.Windows.Forms.ContextMenu
     Friend WithEvents miApri As System.Windows.Forms.MenuItem
+    Friend WithEvents txtFile As System.Windows.Forms.TextBox
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -28,6 +29,7 @@ Partial Class FileDialog
         Me.tmrSearch = New System.Windows.Forms.Timer
         Me.cmMenu = New System.Windows.Forms.ContextMenu
         Me.miApri = New System.Windows.Forms.MenuItem
+        Me.txtFile = New System.Windows.Forms.TextBox
         Me.SuspendLayout()
         '
         'lvFiles
@@ -44,6 +46,15 @@ Partial Class FileDialog
         Me.lvFiles.SmallImageList = Me.imgFiles
         Me.lvFiles.TabIndex = 0
         Me.lvFiles.View = System.Windows.Forms.View.List
+        '
+        'txtFile
+        '
+        Me.txtFile.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.txtFile.Location = New System.Drawing.Point(3, 90)
+        Me.txtFile.Name = "txtFile"
+        Me.txtFile.Size = New System.Drawing.Size(234, 21)
+        Me.txtFile.TabIndex = 1
         '
         'imgFiles
         '
@@ -76,6 +87,7 @@ Partial Class FileDialog
         Me.AutoScroll = True
         Me.ClientSize = New System.Drawing.Size(240, 320)
         Me.Controls.Add(Me.lvFiles)
+        Me.Controls.Add(Me.txtFile)
         Me.Location = New System.Drawing.Point(0, 0)
         Me.Name = "FileDialog"
         Me.Text = "Search File"

@@ -7,10 +7,10 @@ Imports System.IO
 Public Class FileDialog
 
     ''' <summary>
-    ''' PathOut always ends with "\"; the folder navigation and the path building for files rely on
-    ''' that.
+    ''' PathOut always ends with this system's separator; the folder navigation and the path
+    ''' building for files rely on that.
     ''' </summary>
-    Public PathOut As String = "\"
+    Public PathOut As String = Path.DirectorySeparatorChar
     Public Filename As String
     Public Exts As String
     Public Title1 As String = Config.Title_SearchFile
@@ -93,6 +93,8 @@ Public Class FileDialog
 
             End Using
 
+            ' The frame is kept for the slides that open and close the picker.
+            Config.BmpSettings2 = CType(bmp.Clone(), Bitmap)
             e.Graphics.DrawImage(bmp, 0, 0)
 
         End Using
@@ -114,6 +116,12 @@ Public Class FileDialog
         ' MousePosition is in screen coordinates; they match the form's because it is maximized at
         ' 0,0.
         If btnOk.HitTest(MousePosition.X, MousePosition.Y) Then
+            ' In save mode, Ok takes the typed name in the current folder, asking before it overwrites.
+            If Save Then
+                If txtFile.Text = String.Empty Then Exit Sub
+                If File.Exists(PathOut + txtFile.Text) AndAlso MessageBox.Show(Config.Message_OverwriteFile, Config.Message_RequestConfirm, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
+                Filename = PathOut + txtFile.Text
+            End If
             ' Without a chosen file, Ok acts like activating the focused item.
             If Filename = String.Empty Then
                 If lvFiles.FocusedItem IsNot Nothing Then
@@ -139,6 +147,14 @@ Public Class FileDialog
         btnOk.ImageDown = Config.Ok_Push
         btnCancel.ImageDown = Config.Cancel_Push
 
+        ' The text box for a new name is there only in save mode.
+        txtFile.Visible = Save
+        If Save Then
+            lvFiles.Top = txtFile.Bottom + 3
+            lvFiles.Height -= txtFile.Height + 3
+        End If
+
+        PathOut = PathOut.Replace("\"c, Path.DirectorySeparatorChar)
         lvFiles.Focus()
         ListDirectory(PathOut, lvFiles)
     End Sub
@@ -192,7 +208,7 @@ Public Class FileDialog
 
 
         'popolamento listview cartelle
-        If Perc <> "\" Then
+        If Perc <> Path.DirectorySeparatorChar Then
             ' Image index 0 marks "..", and index 1 marks a folder. ItemActivate tells entries
             ' apart by these.
             Dim lvi As New ListViewItem("..")
@@ -234,17 +250,20 @@ Public Class FileDialog
         If lvFiles.FocusedItem.ImageIndex = 0 Then
             'indietro
             PathOut = PathOut.Substring(0, PathOut.Length - 1)
-            PathOut = PathOut.Substring(0, PathOut.LastIndexOf("\") + 1)
+            PathOut = PathOut.Substring(0, PathOut.LastIndexOf(Path.DirectorySeparatorChar) + 1)
             ListDirectory(PathOut, lvFiles)
             Filename = String.Empty
             ' Only the path strip needs repainting.
             Me.Invalidate(New Rectangle(3, 70, Me.Width, 20))
         ElseIf lvFiles.FocusedItem.ImageIndex = 1 Then
             'avanti
-            PathOut = PathOut + lvFiles.FocusedItem.Text + "\"
+            PathOut = PathOut + lvFiles.FocusedItem.Text + Path.DirectorySeparatorChar
             ListDirectory(PathOut, lvFiles)
             Filename = String.Empty
             Me.Invalidate(New Rectangle(3, 70, Me.Width, 20))
+        ElseIf Save Then
+            ' In save mode a tapped file gives its name, to be overwritten with Ok.
+            txtFile.Text = lvFiles.FocusedItem.Text
         Else
             Filename = PathOut + lvFiles.FocusedItem.Text
             tmrSearch.Enabled = False

@@ -400,8 +400,8 @@ Public Class IcoSetting
                         ' apart only if their paths differ in length.
                         Dim nomef As String = System.IO.Path.GetFileNameWithoutExtension(txtCom.Text) & txtCom.Text.Length
                         Dim ico As Bitmap = IconToBMP(txtCom.Text, True, True, DimLargIco, DimAltIco, IcoAdd, True)
-                        ico.Save(DirProgram & "\iconsexe\" & nomef & ".png", System.Drawing.Imaging.ImageFormat.Png)
-                        txtIcon.Text = DirProgram & "\iconsexe\" & nomef & ".png"
+                        txtIcon.Text = IO.Path.Combine(DirProgram, "iconsexe", nomef & ".png")
+                        ico.Save(txtIcon.Text, System.Drawing.Imaging.ImageFormat.Png)
                         ' The pushed image is cleared so it does not pair with the new icon.
                         txtIconPush.Text = String.Empty
                     End If

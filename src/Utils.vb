@@ -1331,7 +1331,7 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                 If Title2 <> String.Empty And Title2 <> "Add" Then fare.Title2 = Title2
                 ' Browsing starts in the folder of the previous file, keeping the trailing
                 ' backslash. For example, "\My Documents\a.png" becomes "\My Documents\".
-                If PathPrec <> String.Empty Then fare.PathOut = PathPrec.Substring(0, PathPrec.LastIndexOf("\") + 1)
+                If PathPrec <> String.Empty Then fare.PathOut = PathPrec.Substring(0, PathPrec.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                 ' An empty, root or vanished folder falls back to PathDefault, and then to the
                 ' root.
                 If fare.PathOut = String.Empty Or fare.PathOut = "\" Or Not System.IO.Directory.Exists(fare.PathOut) Then

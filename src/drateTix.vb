@@ -1800,7 +1800,8 @@ Public Class drateTix
 
     Private Sub drateTix_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         Try
-            If MouseMoveDone Or LoadPage Or SettingsOpened Then Exit Sub
+            'Come col pennino, solo un movimento con il tasto premuto e' un gesto
+            If MouseMoveDone Or LoadPage Or SettingsOpened Or e.Button = MouseButtons.None Then Exit Sub
 
             If Config.GestSettings Then
                 If MouseStart.X >= Screen.PrimaryScreen.Bounds.Width - (20 * Config.Scala) And MouseStart.X <= Screen.PrimaryScreen.Bounds.Width Then

@@ -11,6 +11,7 @@ Public Module Launcher
 
     Public Sub FreshSettings()
         Config.Scala = 1
+        Config.TopFont = New Font("Tahoma", 8, FontStyle.Bold)
         DelMyReg()
         Registry.LocalMachine.CreateSubKey(StateKey).Close()
         Registry.LocalMachine.DeleteSubKeyTree(StateKey)
@@ -65,6 +66,16 @@ Public Module Launcher
     ''' <summary>
     ''' Runs Action answering each message box with Reply; returns their texts.
     ''' </summary>
+    ''' <summary>
+    ''' Taps a drawn button of a full-screen form: the pointer goes to the button and the form gets
+    ''' its click, as a tap gives it.
+    ''' </summary>
+    Public Sub Tap(ByVal F As Form, ByVal ButtonField As String)
+        Dim B As drateTixButton = F.GetType.GetField(ButtonField, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(F)
+        Cursor.Position = New Point(B.X + B.Width \ 2, B.Y + B.Height \ 2)
+        GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, {EventArgs.Empty})
+    End Sub
+
     Public Function Answering(ByVal Reply As DialogResult, ByVal Action As Action) As List(Of String)
         Return WithDialogs(Sub(F) F.DialogResult = Reply, Action)
     End Function
