@@ -72,7 +72,11 @@ Public Module Launcher
     ''' </summary>
     Public Sub Tap(ByVal F As Form, ByVal ButtonField As String)
         Dim B As drateTixButton = F.GetType.GetField(ButtonField, BindingFlags.NonPublic Or BindingFlags.Public Or BindingFlags.Instance).GetValue(F)
-        Cursor.Position = New Point(B.X + B.Width \ 2, B.Y + B.Height \ 2)
+        TapAt(F, New Point(B.X + B.Width \ 2, B.Y + B.Height \ 2))
+    End Sub
+
+    Public Sub TapAt(ByVal F As Form, ByVal Where As Point)
+        Cursor.Position = Where
         GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(F, {EventArgs.Empty})
     End Sub
 
