@@ -90,4 +90,51 @@ Public Class SettingsTests
         Assert.Equal("", GetMyReg("NumIcoP"))
     End Sub
 
+    <Fact>
+    Public Sub ColourButtonsOpenThePickerAtTheCurrentColour()
+        Launcher.FreshSettings()
+        Phone.SetAndDrawTopIcons(Nothing)
+        Using S As Settings = Open()
+            S.pcbBackColor.BackColor = Color.FromArgb(255, 10, 20, 30)
+            Launcher.WithDialogs(Sub(F)
+                                     Dim P As GetColor = TryCast(F, GetColor)
+                                     If P Is Nothing Then Exit Sub
+                                     Assert.Equal({10, 20, 30}, {P.tbR.Value, P.tbG.Value, P.tbB.Value})
+                                     P.tbR.Value = 200
+                                     Launcher.Tap(P, "btnOk")
+                                 End Sub, Sub() S.btnBackColor.PerformClick())
+            Assert.Equal(Color.FromArgb(255, 200, 20, 30).ToArgb, S.pcbBackColor.BackColor.ToArgb)
+            Launcher.WithDialogs(Sub(F)
+                                     Dim P As GetColor = TryCast(F, GetColor)
+                                     If P Is Nothing Then Exit Sub
+                                     P.tbG.Value = 0
+                                     Launcher.Tap(P, "btnCancel")
+                                 End Sub, Sub() S.btnBackColor.PerformClick())
+            Assert.Equal(Color.FromArgb(255, 200, 20, 30).ToArgb, S.pcbBackColor.BackColor.ToArgb)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub WallpaperIsPickedWithTheFilePickerAndCleared()
+        Launcher.FreshSettings()
+        Phone.SetAndDrawTopIcons(Nothing)
+        Dim Dir As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Directory.CreateDirectory(Dir)
+        Dim Wall As String = Path.Combine(Dir, "wall.png")
+        File.WriteAllText(Wall, "")
+        Using S As Settings = Open()
+            S.txtWallP.Text = Path.Combine(Dir, "old.png")
+            Launcher.WithDialogs(Sub(F)
+                                     Dim D As FileDialog = TryCast(F, FileDialog)
+                                     If D Is Nothing Then Exit Sub
+                                     Assert.Equal(Config.Title_ForPort, D.Title2)
+                                     D.lvFiles.FocusedItem = D.lvFiles.Items.Cast(Of ListViewItem).First(Function(I) I.Text = "wall.png")
+                                     D.GetType.GetMethod("lvFiles_ItemActivate", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(D, {D, EventArgs.Empty})
+                                 End Sub, Sub() S.GetType.GetMethod("btnBrowse_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S, {S.btnBrowseP, EventArgs.Empty}))
+            Assert.Equal(Wall, S.txtWallP.Text)
+            S.GetType.GetMethod("btnDel_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S, {S.btnDelP, EventArgs.Empty})
+            Assert.Equal("", S.txtWallP.Text)
+        End Using
+    End Sub
+
 End Class
