@@ -187,7 +187,9 @@ Partial Public Class Settings
     ''' The settings program, started by the launcher's Open settings.
     ''' </summary>
     Public Shared Sub Main()
-        Config.Scala = 1
+        Using GR As Graphics = Graphics.FromHwnd(IntPtr.Zero)
+            Config.Scala = CByte(Math.Max(1, GR.DpiX \ 96))
+        End Using
         Config.TopFont = New Font("Tahoma", 8, FontStyle.Bold)
         LoadLanguage()
         LoadSettings("")

@@ -232,10 +232,7 @@ Public Class drateTix
             End If
 
             If Not (FileName.StartsWith("http://") Or FileName.StartsWith("https://") Or FileName.StartsWith("ctlpnl") Or File.Exists(FileName)) Then
-                If Not File.Exists("\windows\" & FileName) Then
-                    MessageBox.Show(FileName & " - " & Config.Message_StartProgramError, Config.Message_Error, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
-                    Exit Sub
-                End If
+                If Not File.Exists("\windows\" & FileName) Then Throw New FileNotFoundException(FileName)
                 FileName = "\windows\" & FileName
             End If
             If File.Exists(FileName) Then FileName = FileName.Replace("\"c, Path.DirectorySeparatorChar)
