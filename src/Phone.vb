@@ -469,7 +469,10 @@ Module Phone
     Public Sub SetAndDrawTopIcons(ByVal frm As Windows.Forms.Form)
         Try
             Dim DW As Integer = Windows.Forms.Screen.PrimaryScreen.Bounds.Width
-            Dim Operatore As String = GetLineaTxt.Text
+            Dim Operatore As String
+            Using Linea As Windows.Forms.Label = GetLineaTxt()
+                Operatore = Linea.Text
+            End Using
 
             Dim OperatorSize As SizeF
             Ora = Now.ToShortTimeString
@@ -515,25 +518,25 @@ Module Phone
 
             Dim NewBar As New Bitmap(DW, BarH)
             Dim NewBarSet As New Bitmap(DW, BarH)
-            Using G As Graphics = Graphics.FromImage(NewBar), GSet As Graphics = Graphics.FromImage(NewBarSet)
-                G.Clear(Color.Transparent)
-                G.FillRectangle(New SolidBrush(Color.FromArgb(Math.Max(0, Math.Min(255, TopBarTransp)), ColorTopBar)), 0, 0, DW, BarH)
+            Using G As Graphics = Graphics.FromImage(NewBar), GSet As Graphics = Graphics.FromImage(NewBarSet), _
+                  BarBrush As New SolidBrush(Color.FromArgb(Math.Max(0, Math.Min(255, TopBarTransp)), ColorTopBar)), _
+                  TextBrush As New SolidBrush(ColorTextTop), TextBrushSet As New SolidBrush(Color.White)
+                G.FillRectangle(BarBrush, 0, 0, DW, BarH)
                 GSet.FillRectangle(BackSet, 0, 0, DW, BarH)
                 For B As Integer = 0 To Buttons.Length - 1
                     Buttons(B).Paint(G)
                     ButtonsSet(B).Paint(GSet)
                 Next
                 Dim TextY As Single = (BarH - TopTextSize.Height) / 2
-                G.DrawString(Operatore, TopFont, New SolidBrush(ColorTextTop), OperatorX, TextY)
-                G.DrawString(Ora, TopFont, New SolidBrush(ColorTextTop), OraRect.X, TextY)
-                GSet.DrawString(Operatore, TopFont, New SolidBrush(Color.White), OperatorX, TextY)
-                GSet.DrawString(Ora, TopFont, New SolidBrush(Color.White), OraRect.X, TextY)
+                G.DrawString(Operatore, TopFont, TextBrush, OperatorX, TextY)
+                G.DrawString(Ora, TopFont, TextBrush, OraRect.X, TextY)
+                GSet.DrawString(Operatore, TopFont, TextBrushSet, OperatorX, TextY)
+                GSet.DrawString(Ora, TopFont, TextBrushSet, OraRect.X, TextY)
             End Using
             If TopBarBMP IsNot Nothing Then TopBarBMP.Dispose()
             If TopBarBMPSet IsNot Nothing Then TopBarBMPSet.Dispose()
             TopBarBMP = NewBar
             TopBarBMPSet = NewBarSet
-            UpdateTopBar = Now
         Catch ex As Exception
             If Debug Then Utils.WriteLog("Phone SetAndDrawTopIcons Error: " & ex.Message)
         End Try
