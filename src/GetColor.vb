@@ -205,6 +205,7 @@ Public Class GetColor
             ' Callers must set Col before the form loads, because this saved copy is what Cancel
             ' restores.
             OldCol = Me.Col
+            Me.pcbColor.BackColor = Me.Col
             btnOk.ImageDown = Config.Ok_Push
             btnCancel.ImageDown = Config.Cancel_Push
             Me.pnlColor.Focus()

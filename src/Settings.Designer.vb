@@ -369,6 +369,7 @@ Partial Class Settings
         '
         Me.btnTopTextCol.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnTopTextCol.BackColor = System.Drawing.Color.White
+        Me.btnTopTextCol.ForeColor = System.Drawing.Color.Black
         Me.btnTopTextCol.Location = New System.Drawing.Point(142, 32)
         Me.btnTopTextCol.Name = "btnTopTextCol"
         Me.btnTopTextCol.Size = New System.Drawing.Size(73, 25)
@@ -378,6 +379,7 @@ Partial Class Settings
         'btnTopBarCol
         '
         Me.btnTopBarCol.BackColor = System.Drawing.Color.White
+        Me.btnTopBarCol.ForeColor = System.Drawing.Color.Black
         Me.btnTopBarCol.Location = New System.Drawing.Point(33, 32)
         Me.btnTopBarCol.Name = "btnTopBarCol"
         Me.btnTopBarCol.Size = New System.Drawing.Size(56, 25)
@@ -435,6 +437,7 @@ Partial Class Settings
         'btnIcosColor
         '
         Me.btnIcosColor.BackColor = System.Drawing.Color.White
+        Me.btnIcosColor.ForeColor = System.Drawing.Color.Black
         Me.btnIcosColor.Location = New System.Drawing.Point(34, 86)
         Me.btnIcosColor.Name = "btnIcosColor"
         Me.btnIcosColor.Size = New System.Drawing.Size(56, 25)
@@ -1665,6 +1668,7 @@ Partial Class Settings
         '
         Me.btnShadow.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.btnShadow.BackColor = System.Drawing.Color.White
+        Me.btnShadow.ForeColor = System.Drawing.Color.Black
         Me.btnShadow.Location = New System.Drawing.Point(154, 86)
         Me.btnShadow.Name = "btnShadow"
         Me.btnShadow.Size = New System.Drawing.Size(60, 25)

@@ -318,9 +318,11 @@ Partial Public Class Settings
 
     ''' <summary>
     ''' NIcosPage follows the number of pages (a new page gets the default 11, that is 12 icons), and
-    ''' cmbPage lists the page numbers.
+    ''' cmbPage lists the page numbers. InitializeComponent's Minimum moves Value before the form
+    ''' has loaded; that change leaves the loaded counts alone.
     ''' </summary>
     Private Sub txtNPages_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNPages.ValueChanged
+        If Not IsHandleCreated Then Exit Sub
         Dim Pages As Integer = CInt(txtNPages.Value)
         Dim Before As Integer = Config.NIcosPage.Length
         ReDim Preserve Config.NIcosPage(Pages - 1)
@@ -336,6 +338,7 @@ Partial Public Class Settings
 
     Private Sub cmbPage_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPage.SelectedIndexChanged
         If cmbPage.SelectedIndex >= 0 Then txtIcosPage.Value = Config.NIcosPage(cmbPage.SelectedIndex) + 1
+        txtIcosPage.Enabled = cmbPage.SelectedIndex >= 0
     End Sub
 
     Private Sub txtIcosPage_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIcosPage.ValueChanged

@@ -23,6 +23,9 @@ Public Class SettingsTests
             Assert.Equal(3D, S.txtNPages.Value)
             Assert.Equal("Nothing", S.cmbAnimation.Text)
             Assert.Equal(12D, S.txtIcosPage.Value)
+            Assert.True(S.txtIcosPage.Enabled)
+            S.cmbPage.SelectedIndex = 1
+            Assert.Equal(6D, S.txtIcosPage.Value)
             Assert.Equal("Pagine", S.lblPages.Text)
             Assert.Equal(Config.Title_Settings, S.Text)
         End Using
@@ -51,20 +54,25 @@ Public Class SettingsTests
     <Fact>
     Public Sub ClosingWithYesSavesAndTellsTheLauncher()
         Launcher.FreshSettings()
+        SetMyReg("NPages", "3")
+        SetMyReg("NIcosPage1", "5")
+        SetMyReg("NIcosPage2", "7")
+        SetMyReg("NIcosPage3", "2")
+        LoadSettings("")
+        LoadAllPages()
         Dim S As Settings = Open()
         S.nudNumIcoP.Value = 3
-        S.txtNPages.Value = 2
         S.cmbPage.SelectedIndex = 1
-        S.txtIcosPage.Value = 5
+        S.txtIcosPage.Value = 4
         S.pcbBackColor.BackColor = Color.FromArgb(255, 9, 8, 7)
         Dim Messages As List(Of String) = Launcher.Answering(DialogResult.Yes, Sub() S.Close())
         Assert.Equal({Config.Message_ConfirmSave}, Messages)
         Assert.True(S.IsDisposed)
         Assert.Equal("True", GetMyReg("SettingsSaved"))
         Assert.Equal("3", GetMyReg("NumIcoP"))
-        Assert.Equal("2", GetMyReg("NPages"))
-        Assert.Equal("4", GetMyReg("NIcosPage2"))
-        Assert.Equal("Add", GetMyReg("NameIco4P2", "Pages"))
+        Assert.Equal("3", GetMyReg("NPages"))
+        Assert.Equal({"5", "3", "2"}, {GetMyReg("NIcosPage1"), GetMyReg("NIcosPage2"), GetMyReg("NIcosPage3")})
+        Assert.Equal("Add", GetMyReg("NameIco3P2", "Pages"))
         Assert.Equal(Color.FromArgb(255, 9, 8, 7).ToArgb.ToString, GetMyReg("BackCol"))
     End Sub
 
@@ -95,6 +103,12 @@ Public Class SettingsTests
         Launcher.FreshSettings()
         Phone.SetAndDrawTopIcons(Nothing)
         Using S As Settings = Open()
+            Launcher.WithDialogs(Sub(F)
+                                     Dim P As GetColor = TryCast(F, GetColor)
+                                     If P Is Nothing Then Exit Sub
+                                     Assert.Equal(Color.Black.ToArgb, P.pcbColor.BackColor.ToArgb)
+                                     Launcher.Tap(P, "btnCancel")
+                                 End Sub, Sub() S.btnTopBarCol.PerformClick())
             S.pcbBackColor.BackColor = Color.FromArgb(255, 10, 20, 30)
             Launcher.WithDialogs(Sub(F)
                                      Dim P As GetColor = TryCast(F, GetColor)
