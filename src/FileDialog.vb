@@ -116,9 +116,12 @@ Public Class FileDialog
         ' MousePosition is in screen coordinates; they match the form's because it is maximized at
         ' 0,0.
         If btnOk.HitTest(MousePosition.X, MousePosition.Y) Then
-            ' In save mode, Ok takes the typed name in the current folder, asking before it overwrites.
+            ' In save mode, Ok takes the typed name, with the extension of Exts added when it lacks
+            ' it, in the current folder, asking before it overwrites.
             If Save Then
                 If txtFile.Text = String.Empty Then Exit Sub
+                Dim Ext As String = Path.GetExtension(Exts.Split("|"c)(0))
+                If Not txtFile.Text.ToLower.EndsWith(Ext.ToLower) Then txtFile.Text += Ext
                 If File.Exists(PathOut + txtFile.Text) AndAlso MessageBox.Show(Config.Message_OverwriteFile, Config.Message_RequestConfirm, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.No Then Exit Sub
                 Filename = PathOut + txtFile.Text
             End If

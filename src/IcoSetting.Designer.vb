@@ -65,6 +65,7 @@ Partial Class IcoSetting
         '
         Me.cmbIcoType.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.cmbIcoType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbIcoType.ForeColor = System.Drawing.Color.MidnightBlue
         Me.cmbIcoType.Items.Add("Normal")
         Me.cmbIcoType.Items.Add("Normal (No open animation)")

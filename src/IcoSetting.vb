@@ -389,7 +389,7 @@ Public Class IcoSetting
                 Dim cmd As String = txtCom.Text
 
                 OpenFile(Me, "*.*", Title_SearchFile, Title_For & " " & txtName.Text, txtCom.Text, PathOutExe)
-                If txtCom.Text <> String.Empty Then
+                If txtCom.Text <> cmd Then
                     If MessageBox.Show(Message_ChangeIconFileName, Message_RequestConfirm, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                         txtName.Text = System.IO.Path.GetFileNameWithoutExtension(txtCom.Text)
                     End If

@@ -1334,7 +1334,7 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                 If PathPrec <> String.Empty Then fare.PathOut = PathPrec.Substring(0, PathPrec.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                 ' An empty, root or vanished folder falls back to PathDefault, and then to the
                 ' root.
-                If fare.PathOut = String.Empty Or fare.PathOut = "\" Or Not System.IO.Directory.Exists(fare.PathOut) Then
+                If fare.PathOut = String.Empty Or fare.PathOut = IO.Path.DirectorySeparatorChar Or Not System.IO.Directory.Exists(fare.PathOut) Then
                     If PathDefault <> String.Empty Then
                         fare.PathOut = PathDefault
                     Else

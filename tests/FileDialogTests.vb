@@ -53,7 +53,10 @@ Public Class FileDialogTests
             Dim Messages As List(Of String) = Launcher.Answering(DialogResult.No, Sub() Launcher.Tap(D, "btnOk"))
             Assert.Equal({Config.Message_OverwriteFile}, Messages)
             Assert.True(D.Visible)
-            D.txtFile.Text = "new.drateTix"
+            D.txtFile.Text = "old"
+            Messages = Launcher.Answering(DialogResult.No, Sub() Launcher.Tap(D, "btnOk"))
+            Assert.Equal({Config.Message_OverwriteFile}, Messages)
+            D.txtFile.Text = "new"
             Messages = Launcher.Answering(DialogResult.No, Sub() Launcher.Tap(D, "btnOk"))
             Assert.Empty(Messages)
             Assert.Equal(Path.Combine(Dir, "new.drateTix"), D.Filename)

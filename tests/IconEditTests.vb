@@ -19,6 +19,7 @@ Public Class IconEditTests
     <Fact>
     Public Sub EditSavesTheDialogsValuesOnTheIcon()
         Dim Picture As String = Image()
+        Dim Asked As New List(Of String)
         Using L As TestLauncher = Launcher.Start()
             Launcher.WithDialogs(Sub(F)
                                      Dim S As IcoSetting = TryCast(F, IcoSetting)
@@ -26,15 +27,20 @@ Public Class IconEditTests
                                      Assert.Equal("Calendar", S.txtName.Text)
                                      S.txtName.Text = "Mine"
                                      S.txtIcon.Text = Picture
-                                     S.txtCom.Text = ""
-                                     S.cmbIcoType.Text = "Normal"
+                                     S.txtCom.Text = Picture
+                                     Asked = Launcher.WithDialogs(Sub(D)
+                                                                      If TypeOf D Is FileDialog Then Launcher.Tap(D, "btnCancel") Else D.DialogResult = DialogResult.No
+                                                                  End Sub, Sub() S.GetType.GetMethod("btnBrowseCom_Click", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(S, {S, EventArgs.Empty}))
+                                     S.cmbIcoType.SelectedIndex = 1
                                      Launcher.Tap(S, "btnSave")
                                  End Sub, Sub() Menu(L, "miEdit_Click", 1))
+            Assert.Empty(Asked)
+            Assert.Equal(Picture, GetMyReg("PathComIco1P1", "Pages"))
             Assert.Equal("Mine", L.Icons(1).Name)
             Assert.Equal(Picture, Config.ColPages(0).PathIcos(1))
             Assert.Equal(10, L.Icons(1).Image.Width)
             Assert.Equal("Mine", GetMyReg("NameIco1P1", "Pages"))
-            Assert.Equal("Normal", GetMyReg("TypeIco1P1", "Pages"))
+            Assert.Equal("Normal (No open animation)", GetMyReg("TypeIco1P1", "Pages"))
         End Using
     End Sub
 

@@ -103,12 +103,14 @@ Public Class SettingsTests
         Launcher.FreshSettings()
         Phone.SetAndDrawTopIcons(Nothing)
         Using S As Settings = Open()
+            Dim Sample As Color
             Launcher.WithDialogs(Sub(F)
                                      Dim P As GetColor = TryCast(F, GetColor)
                                      If P Is Nothing Then Exit Sub
-                                     Assert.Equal(Color.Black.ToArgb, P.pcbColor.BackColor.ToArgb)
+                                     Sample = P.pcbColor.BackColor
                                      Launcher.Tap(P, "btnCancel")
                                  End Sub, Sub() S.btnTopBarCol.PerformClick())
+            Assert.Equal(Color.Black.ToArgb, Sample.ToArgb)
             S.pcbBackColor.BackColor = Color.FromArgb(255, 10, 20, 30)
             Launcher.WithDialogs(Sub(F)
                                      Dim P As GetColor = TryCast(F, GetColor)
@@ -148,6 +150,15 @@ Public Class SettingsTests
             Assert.Equal(Wall, S.txtWallP.Text)
             S.GetType.GetMethod("btnDel_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S, {S.btnDelP, EventArgs.Empty})
             Assert.Equal("", S.txtWallP.Text)
+            Dim OpenedIn As String = Nothing
+            Launcher.WithDialogs(Sub(F)
+                                     Dim D As FileDialog = TryCast(F, FileDialog)
+                                     If D Is Nothing Then Exit Sub
+                                     OpenedIn = D.PathOut
+                                     Launcher.Tap(D, "btnCancel")
+                                 End Sub, Sub() S.GetType.GetMethod("btnBrowse_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(S, {S.btnBrowseL, EventArgs.Empty}))
+            Assert.Equal(Dir & Path.DirectorySeparatorChar, OpenedIn)
+            Assert.Equal("", S.txtWallL.Text)
         End Using
     End Sub
 
