@@ -812,7 +812,6 @@ Public Class drateTix
     Private Sub drateTix_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         Try
             If Config.Debug Then WriteLog("Clean Memory")
-            Application.DoEvents()
             GC.Collect()
             GC.WaitForPendingFinalizers()
             GC.GetTotalMemory(True)

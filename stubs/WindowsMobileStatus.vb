@@ -1,6 +1,8 @@
 ' Stand-in for Microsoft.WindowsMobile.Status (Windows Mobile's device state), which this machine
 ' does not have. Each value is read from this machine's registry under
 ' HKEY_LOCAL_MACHINE\System\State, under the property's own name, with a plain default when absent.
+' A SystemState or RegistryState object checks its value once a second on a Windows Forms Timer,
+' until Dispose, and raises Changed on the UI thread when the value has changed.
 Imports Microsoft.Win32
 
 Namespace Global.Microsoft.WindowsMobile.Status
@@ -34,15 +36,53 @@ Namespace Global.Microsoft.WindowsMobile.Status
 
     Public Delegate Sub ChangeEventHandler(ByVal sender As Object, ByVal args As ChangeEventArgs)
 
+    ''' <summary>
+    ''' Reads a value once a second, seeing what other programs wrote, and calls Raise when it
+    ''' differs from the value read before.
+    ''' </summary>
+    Friend Class StateWatch
+        Private WithEvents Tmr As New Timer
+        Private ReadOnly ReadValue As Func(Of Object)
+        Private ReadOnly Raise As Action
+        Private Last As Object
+
+        Public Sub New(ByVal ReadValue As Func(Of Object), ByVal Raise As Action)
+            Me.ReadValue = ReadValue
+            Me.Raise = Raise
+            Last = ReadValue()
+            Tmr.Interval = 1000
+            Tmr.Enabled = True
+        End Sub
+
+        Private Sub Tmr_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Tmr.Tick
+            Global.drateTix.Utils.RefreshRegistry()
+            Dim Value As Object = ReadValue()
+            If Equals(Value, Last) Then Exit Sub
+            Last = Value
+            Raise()
+        End Sub
+
+        Public Sub Dispose()
+            Tmr.Dispose()
+        End Sub
+    End Class
+
     Public Class SystemState
         Public Const StateKey As String = "HKEY_LOCAL_MACHINE\System\State"
 
         Public Event Changed As ChangeEventHandler
+        Private ReadOnly Watch As StateWatch
 
+        ''' <summary>
+        ''' PhoneOperator is kept as PhoneOperatorName; the other properties under their own names.
+        ''' </summary>
         Public Sub New(ByVal [property] As SystemProperty)
+            Dim name As String = If([property] = SystemProperty.PhoneOperator, "PhoneOperatorName", [property].ToString)
+            Watch = New StateWatch(Function() Read(name, Nothing), Sub() RaiseEvent Changed(Me, New ChangeEventArgs))
         End Sub
 
         Public Sub Dispose()
+            Watch.Dispose()
         End Sub
 
         Private Shared Function Read(ByVal name As String, ByVal [default] As Object) As Object
@@ -143,15 +183,18 @@ Namespace Global.Microsoft.WindowsMobile.Status
     End Class
 
     ''' <summary>
-    ''' Watches one registry value; nothing here raises Changed.
+    ''' Watches one registry value.
     ''' </summary>
     Public Class RegistryState
         Public Event Changed As ChangeEventHandler
+        Private ReadOnly Watch As StateWatch
 
         Public Sub New(ByVal key As String, ByVal valueName As String)
+            Watch = New StateWatch(Function() Registry.GetValue(key, valueName, Nothing), Sub() RaiseEvent Changed(Me, New ChangeEventArgs))
         End Sub
 
         Public Sub Dispose()
+            Watch.Dispose()
         End Sub
     End Class
 

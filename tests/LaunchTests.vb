@@ -34,6 +34,37 @@ Public Class LaunchTests
     End Sub
 
     <Fact>
+    Public Sub ExitAnsweredYesEndsTheProgramEvenWithARepaintPending()
+        ' Run as Main runs it; a repaint is queued while it closes, as other windows cause.
+        Dim L As TestLauncher = Launcher.Start()
+        Dim Repainted As Boolean = False
+        AddHandler L.Closing, Sub()
+                                  If Repainted Then Exit Sub
+                                  Repainted = True
+                                  L.Invalidate()
+                              End Sub
+        Dim Messages As New List(Of String)
+        Using Watchdog As New Timer, Go As New Timer
+            Watchdog.Interval = 10000
+            AddHandler Watchdog.Tick, Sub()
+                                          Watchdog.Stop()
+                                          Throw New TimeoutException("The program still runs 10 s after Exit.")
+                                      End Sub
+            Go.Interval = 100
+            AddHandler Go.Tick, Sub()
+                                    Go.Stop()
+                                    Messages.AddRange(Launcher.Answering(DialogResult.No, Sub() L.Invoke("miExit_Click", L, EventArgs.Empty)))
+                                    Messages.AddRange(Launcher.Answering(DialogResult.Yes, Sub() L.Invoke("miExit_Click", L, EventArgs.Empty)))
+                                End Sub
+            Watchdog.Start()
+            Go.Start()
+            Application.Run(L)
+        End Using
+        Assert.Equal({Config.Message_CloseiFonz, Config.Message_CloseiFonz}, Messages)
+        Assert.True(L.IsDisposed)
+    End Sub
+
+    <Fact>
     Public Sub StatusTickCountsTheBadgesFromTheDevice()
         Using L As TestLauncher = Launcher.Start()
             Launcher.SetState("PhoneMissedCalls", 3)

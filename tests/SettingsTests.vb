@@ -131,6 +131,30 @@ Public Class SettingsTests
     End Sub
 
     <Fact>
+    Public Sub PickersStatusBarFollowsTheDeviceState()
+        Launcher.FreshSettings()
+        Phone.SetAndDrawTopIcons(Nothing)
+        Dim Before, After As Rectangle
+        Using S As Settings = Open()
+            Launcher.WithDialogs(Sub(F)
+                                     Dim P As GetColor = TryCast(F, GetColor)
+                                     If P Is Nothing Then Exit Sub
+                                     Before = Phone.OperatorRect
+                                     Launcher.SetState("PhoneOperatorName", "A much longer operator")
+                                     Dim Waited As Integer = 0
+                                     While Phone.OperatorRect = Before And Waited < 60
+                                         Application.DoEvents()
+                                         Threading.Thread.Sleep(50)
+                                         Waited += 1
+                                     End While
+                                     After = Phone.OperatorRect
+                                     Launcher.Tap(P, "btnCancel")
+                                 End Sub, Sub() S.btnTopBarCol.PerformClick())
+        End Using
+        Assert.True(After.Width > Before.Width)
+    End Sub
+
+    <Fact>
     Public Sub WallpaperIsPickedWithTheFilePickerAndCleared()
         Launcher.FreshSettings()
         Phone.SetAndDrawTopIcons(Nothing)
