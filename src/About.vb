@@ -68,8 +68,10 @@ Public Class About
             Dim sz As Drawing.SizeF = g.MeasureString("Version " & VersionProgram, fo)
             ' Gray is drawn first and white 1 pixel lower, leaving a gray edge above the text. It
             ' is centred: on a 240-wide screen with 100-wide text, x is 70.
-            g.DrawString("Version " & VersionProgram, fo, New SolidBrush(Color.Gray), max_width / 2 - sz.Width / 2, y)
-            g.DrawString("Version " & VersionProgram, fo, New SolidBrush(Color.White), max_width / 2 - sz.Width / 2, y + 1)
+            Dim GrayBrush As New SolidBrush(Color.Gray), WhiteBrush As New SolidBrush(Color.White)
+            g.DrawString("Version " & VersionProgram, fo, GrayBrush, max_width / 2 - sz.Width / 2, y)
+            g.DrawString("Version " & VersionProgram, fo, WhiteBrush, max_width / 2 - sz.Width / 2, y + 1)
+            GrayBrush.Dispose() : WhiteBrush.Dispose() : fo.Dispose()
 
             g.Dispose()
         Catch ex As Exception

@@ -42,11 +42,15 @@ Public Class MyIcons
         End Get
         Set(ByVal Value As Integer)
             m_NIcos = Value
-            ' Only commands, names and normal images are reallocated here. ReDim without Preserve
-            ' drops their current contents.
+            ' All seven arrays are reallocated here. ReDim without Preserve drops their current
+            ' contents.
             ReDim m_Coms(m_NIcos)
             ReDim m_Names(m_NIcos)
+            ReDim m_PathIcos(m_NIcos)
             ReDim m_Icos(m_NIcos)
+            ReDim m_PathIcosPush(m_NIcos)
+            ReDim m_IcosPush(m_NIcos)
+            ReDim m_TypeIco(m_NIcos)
         End Set
     End Property
 

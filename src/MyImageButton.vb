@@ -208,6 +208,7 @@ Public Class MyImageButton
                         ' The source is scaled to fill the client area. For example, a 32x32
                         ' bitmap in a 64x64 area draws at twice its size.
                         gx.DrawImage(m_image, m_clientArea, 0, 0, m_image.Width, m_image.Height, GraphicsUnit.Pixel, attr)
+                        attr.Dispose()
                     Else
                         gx.DrawImage(m_image, m_clientArea, New Rectangle(0, 0, m_image.Width, m_image.Height), GraphicsUnit.Pixel)
                     End If
@@ -217,6 +218,7 @@ Public Class MyImageButton
                     Dim c As Color = GetTransparentColor(m_imageDown)
                     attr.SetColorKey(c, c)
                     gx.DrawImage(m_imageDown, m_clientArea, 0, 0, m_imageDown.Width, m_imageDown.Height, GraphicsUnit.Pixel, attr)
+                    attr.Dispose()
                 Else
                     gx.DrawImage(m_imageDown, m_clientArea, New Rectangle(0, 0, m_imageDown.Width, m_imageDown.Height), GraphicsUnit.Pixel)
                 End If

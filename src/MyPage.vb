@@ -13,6 +13,7 @@ Public Class MyPage
         m_NIcos = 11
         ReDim m_Coms(11)
         ReDim m_Names(11)
+        ReDim m_PathIcos(11)
         ReDim m_Icos(11)
     End Sub
 
@@ -32,9 +33,10 @@ Public Class MyPage
         Set(ByVal Value As Integer)
             m_NIcos = Value
             ' ReDim without Preserve replaces the arrays, so setting NIcos drops every command,
-            ' name and bitmap already stored.
+            ' name, path and bitmap already stored.
             ReDim m_Coms(m_NIcos)
             ReDim m_Names(m_NIcos)
+            ReDim m_PathIcos(m_NIcos)
             ReDim m_Icos(m_NIcos)
         End Set
     End Property

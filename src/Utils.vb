@@ -290,7 +290,7 @@ Public Declare Function BitBlt Lib "coredll.dll" _
             If FileName <> String.Empty Then
                 '#####File Cfg#####
                 Call DelMyReg()
-                Dim sr As System.IO.StreamReader = New System.IO.StreamReader(FileName)
+                Using sr As System.IO.StreamReader = New System.IO.StreamReader(FileName)
 
                 sLine = sr.ReadLine()
                 While Not sLine Is Nothing
@@ -310,11 +310,10 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                         sPth = sLine.Split("|"c)(1)
                         sNameVal = sLine.Split("|"c)(0)
                     End If
-                    ' The key is the text before the first "=". The value is the text between the
-                    ' first and second "=". A line with no "=" throws here, which ends the import
-                    ' at that line.
+                    ' The key is the text before the first "=". The value is all the text after it.
+                    ' A line with no "=" throws here, which ends the import at that line.
                     sDyn = sNameVal.Split("="c)(0)
-                    sNam = sNameVal.Split("="c)(1)
+                    sNam = sNameVal.Substring(sDyn.Length + 1)
                     If sPth <> String.Empty Then
                         SetMyReg(sDyn, sNam, sPth)
                     Else
@@ -324,7 +323,7 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                     sLine = sr.ReadLine
                 End While
                 sr.Close()
-                sr = Nothing
+                End Using
             Else
                 sTmp = GetMyReg("DimAltIco")
                 If sTmp <> String.Empty Then
@@ -725,6 +724,7 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                 Next
             End If
         Catch ex As Exception
+            If sr IsNot Nothing Then sr.Close()
             MessageBox.Show(ex.Message, "Utils SaveSettings Error", MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
             If Config.Debug Then WriteLog("Utils SaveSettings Error: " & ex.Message)
         End Try
@@ -1385,7 +1385,9 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                             End If
                             ' The current form is captured into BmpSettings before its icon panel
                             ' is hidden, so the slide animation draws the form as it was.
-                            Config.BmpSettings = New Bitmap(GetScreenshot(isett.CreateGraphics, isett.ClientRectangle))
+                            Using gs As Graphics = isett.CreateGraphics, Shot As Bitmap = GetScreenshot(gs, isett.ClientRectangle)
+                                Config.BmpSettings = New Bitmap(Shot)
+                            End Using
                             isett.pnlIco.Visible = False
                             fare.Redraw(fare.ClientRectangle)
                             isett.Redraw(isett.ClientRectangle)
@@ -1571,6 +1573,7 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                         End If
                     End Using
                 End Using
+                i.Dispose()
                 Return bmNew
             Else
                 Return IconDefault
@@ -1610,7 +1613,7 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                     gx.DrawLine(New Pen(Color.Magenta, 2), 1, 1, 2, 2)
                     gx.DrawLine(New Pen(Color.Magenta, 2), bmSze.Width, 1, bmSze.Width - 3, 2)
                     gx.DrawLine(New Pen(Color.Magenta, 2), 1, bmSze.Height, 2, bmSze.Height - 3)
-                    gx.DrawLine(New Pen(Color.Magenta, 2), bmSze.Width, bmSze.Height, bmSze.Width - 3, bmSze.Width - 3)
+                    gx.DrawLine(New Pen(Color.Magenta, 2), bmSze.Width, bmSze.Height, bmSze.Width - 3, bmSze.Height - 3)
                 End If
             End Using
         Catch ex As Exception

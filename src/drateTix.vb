@@ -296,8 +296,8 @@ Public Class drateTix
                 If UpdateCalApp <= 0 Then
                     NumCalend = 0
                     If CalApp Is Nothing Then CalApp = New OutlookSession
-                    NumCalend = CalApp.Appointments.Items.Restrict("[START] >= " & Now.ToUniversalTime & _
-                        " AND [END] <= " & Now.AddDays(Config.CalendarDays).ToUniversalTime).Count
+                    NumCalend = CalApp.Appointments.Items.Restrict("[START] >= """ & Now.ToString("MM/dd/yyyy hh:mm tt", Globalization.CultureInfo.InvariantCulture) & _
+                        """ AND [END] <= """ & Now.AddDays(Config.CalendarDays).ToString("MM/dd/yyyy hh:mm tt", Globalization.CultureInfo.InvariantCulture) & """").Count
                     UpdateCalApp = 60
                 Else
                     UpdateCalApp -= 1
@@ -728,12 +728,12 @@ Public Class drateTix
                                     .DrawImage(Config.PalOn, New Rectangle(PosPal.X, PosPal.Y, Config.PalOn.Width, _
                                         Config.PalOn.Height), 0, 0, Config.PalOn.Width, Config.PalOn.Height, _
                                         GraphicsUnit.Pixel, MyTransparentAttributes)
-                                    PosPal.X += Config.PalOn.Width + 4
+                                    PosPal.X += Config.PalOn.Width + 2
                                 Else
                                     .DrawImage(Config.PalOff, New Rectangle(PosPal.X, PosPal.Y, Config.PalOff.Width, _
                                         Config.PalOff.Height), 0, 0, Config.PalOff.Width, Config.PalOff.Height, _
                                         GraphicsUnit.Pixel, MyTransparentAttributes)
-                                    PosPal.X += Config.PalOff.Width + 4
+                                    PosPal.X += Config.PalOff.Width + 2
                                 End If
                             Next
                         End Using
@@ -781,6 +781,7 @@ Public Class drateTix
                     End If
 
                     e.Graphics.DrawImage(Config.drateTixMain, 0, 0)
+                    NameBrush.Dispose() : ShadowNameBrush.Dispose()
                 End With
             End Using
 
@@ -2217,7 +2218,9 @@ Public Class drateTix
 
     Public Sub Redraw(ByVal Area As Rectangle)
         Try
-            OnPaint(New PaintEventArgs(Me.CreateGraphics, Area))
+            Using g As Graphics = Me.CreateGraphics
+                OnPaint(New PaintEventArgs(g, Area))
+            End Using
         Catch ex As Exception
             If Config.Debug Then WriteLog("drateTix Redraw Error: " + ex.Message)
         End Try
@@ -2248,12 +2251,17 @@ Public Class drateTix
                 If Config.VisDay Then
                     NameCal = GetCalName()
                     Dim NameCalSize As SizeF = g.MeasureString(NameCal, NameCalFont)
-                    g.DrawString(NameCal, NameCalFont, New SolidBrush(Color.White), MyImmPos.X + (((MyImmSize.Width / 2) - NameCalSize.Width / 2)) + NameCalXPos, MyImmPos.Y + NameCalYPos)
+                    Using WhiteBrush As New SolidBrush(Color.White)
+                        g.DrawString(NameCal, NameCalFont, WhiteBrush, MyImmPos.X + (((MyImmSize.Width / 2) - NameCalSize.Width / 2)) + NameCalXPos, MyImmPos.Y + NameCalYPos)
+                    End Using
                 End If
                 If Config.VisNDay Then
                     Dim NDaySize As SizeF = g.MeasureString(Now.Day.ToString.ToLower, NDayFont)
-                    g.DrawString(Now.Day.ToString.ToLower, NDayFont, New SolidBrush(Color.Black), (MyImmPos.X + (((MyImmSize.Width / 2) - NDaySize.Width / 2)) + (NDayFontXPos)), MyImmPos.Y + ((MyImmSize.Height / 2) - NDaySize.Height / 2) + NDayFontYPos)
+                    Using BlackBrush As New SolidBrush(Color.Black)
+                        g.DrawString(Now.Day.ToString.ToLower, NDayFont, BlackBrush, (MyImmPos.X + (((MyImmSize.Width / 2) - NDaySize.Width / 2)) + (NDayFontXPos)), MyImmPos.Y + ((MyImmSize.Height / 2) - NDaySize.Height / 2) + NDayFontYPos)
+                    End Using
                 End If
+                NDayFont.Dispose() : NameCalFont.Dispose()
             End If
         Catch ex As Exception
             If Config.Debug Then WriteLog("drateTix DrawCalendar Error: " + ex.Message)
@@ -2410,5 +2418,6 @@ Public Class drateTix
                 WallIcons.Add(BMP.Clone)
             End Using
         Next
+        HorizontalBrush.Dispose() : HorizontalPenShadow.Dispose()
     End Sub
 End Class

@@ -67,4 +67,19 @@ Public Class HomeScreenTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub IconSetsSizeEveryArrayToTheirCount()
+        Dim Icons As New MyIcons
+        Icons.NIcos = 14
+        For Each A As Array In {Icons.Coms, Icons.Names, Icons.PathIcos, Icons.Icos, Icons.PathIcosPush, Icons.IcosPush, Icons.TypeIco}
+            Assert.Equal(15, A.Length)
+        Next
+        Dim Page As New MyPage
+        Assert.Equal(12, Page.PathIcos.Length)
+        Page.NIcos = 14
+        For Each A As Array In {Page.Coms, Page.Names, Page.PathIcos, Page.Icos}
+            Assert.Equal(15, A.Length)
+        Next
+    End Sub
+
 End Class
