@@ -183,8 +183,8 @@ Public Class FileDialog
         Cursor.Current = Cursors.WaitCursor
         lv.Items.Clear()
 
-        ' Despite the names, sl holds folders and slDir holds files. Both are keyed by full path.
-        ' A file matched by two patterns in Exts gives a duplicate key, and Add throws.
+        ' Despite the names, sl holds folders and slDir holds files. Both are keyed by full path,
+        ' so a file matched by two patterns in Exts is listed once.
         Dim sl As New SortedList()
         Dim slDir As New SortedList()
 
@@ -200,7 +200,7 @@ Public Class FileDialog
             ' Exts is a "|"-separated list of search patterns, for example "*.jpg|*.png".
             For Each f As String In Exts.Split(New Char() {"|"c})
                 For Each driFile As FileInfo In di.GetFiles(f)
-                    slDir.Add(driFile.FullName, driFile.Name)
+                    slDir(driFile.FullName) = driFile.Name
                 Next
             Next
         Else

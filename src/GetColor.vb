@@ -96,7 +96,8 @@ Public Class GetColor
             Dim PrimaryNewHeight As Integer = Screen.PrimaryScreen.Bounds.Height
 
             ' The bitmap is rebuilt at the current screen size on every paint, so rotation is
-            ' picked up.
+            ' picked up. The old one is disposed first.
+            If Config.BmpSettings2 IsNot Nothing Then Config.BmpSettings2.Dispose()
             Config.BmpSettings2 = New Bitmap(PrimaryNewWidth, PrimaryNewHeight)
             Using g As Graphics = Graphics.FromImage(Config.BmpSettings2)
 
@@ -109,10 +110,12 @@ Public Class GetColor
                 ' example, Ok at 5 with width 60 ends at 65, and Cancel at 175 leaves a 110 gap;
                 ' 40-wide text then starts at 55 - 20 + 65 = 100.
                 Dim PosX As Integer = ((btnCancel.X - (btnOk.X + btnOk.Width)) / 2) - (SizeFont.Width / 2) + (btnOk.X + btnOk.Width)
-                g.DrawString("Pick a color", DrawingFont, New SolidBrush(Color.Black), PosX, (50 - SizeFont.Height))
+                Dim BlackBrush As New SolidBrush(Color.Black), WhiteBrush As New SolidBrush(Color.White)
+                g.DrawString("Pick a color", DrawingFont, BlackBrush, PosX, (50 - SizeFont.Height))
                 ' The white copy is drawn one pixel lower and after the black one, so the black
                 ' shows as a shadow.
-                g.DrawString("Pick a color", DrawingFont, New SolidBrush(Color.White), PosX, (51 - SizeFont.Height))
+                g.DrawString("Pick a color", DrawingFont, WhiteBrush, PosX, (51 - SizeFont.Height))
+                BlackBrush.Dispose() : WhiteBrush.Dispose() : DrawingFont.Dispose()
 
                 btnOk.Paint(g)
                 btnCancel.Paint(g)
@@ -134,7 +137,9 @@ Public Class GetColor
         'Update part of Screen
         Try
             ' OnPaint draws the full bitmap at 0,0, so Area does not limit what is repainted.
-            Me.OnPaint(New System.Windows.Forms.PaintEventArgs(Me.CreateGraphics(), Area))
+            Using g As Graphics = Me.CreateGraphics()
+                Me.OnPaint(New System.Windows.Forms.PaintEventArgs(g, Area))
+            End Using
         Catch ex As Exception
             If Config.Debug Then Utils.WriteLog("Get Color Redraw Error: " & ex.Message)
         End Try
@@ -171,7 +176,10 @@ Public Class GetColor
                 Me.Redraw(btnOk.ClientArea)
 
                 ' The screenshot is taken while the form is still showing.
-                Config.BmpSettings2 = New Bitmap(Utils.GetScreenshot(Me.CreateGraphics(), Me.ClientRectangle))
+                Using g As Graphics = Me.CreateGraphics(), Shot As Bitmap = Utils.GetScreenshot(g, Me.ClientRectangle)
+                    Config.BmpSettings2.Dispose()
+                    Config.BmpSettings2 = New Bitmap(Shot)
+                End Using
                 DisposeStatus()
                 Me.Close()
                 Exit Sub
@@ -186,7 +194,10 @@ Public Class GetColor
                 ' Col is put back before closing, so a caller reading Col after Cancel gets the
                 ' colour it passed in.
                 Col = OldCol
-                Config.BmpSettings2 = New Bitmap(Utils.GetScreenshot(Me.CreateGraphics(), Me.ClientRectangle))
+                Using g As Graphics = Me.CreateGraphics(), Shot As Bitmap = Utils.GetScreenshot(g, Me.ClientRectangle)
+                    Config.BmpSettings2.Dispose()
+                    Config.BmpSettings2 = New Bitmap(Shot)
+                End Using
                 DisposeStatus()
                 Me.Close()
                 Exit Sub

@@ -125,6 +125,7 @@ Public Class IcoSetting
                 ' leaves a shadow along its upper edge.
                 g.DrawString(Title_IconSettings, trd2Font, trd2Shadow, CType(x, Single), CType(50 * Scala, Single) - sz2.Height)
                 g.DrawString(Title_IconSettings, trd2Font, trd2Fill, CType(x, Single), CType(51 * Scala, Single) - sz2.Height)
+                trd2Fill.Dispose() : trd2Font.Dispose() : trd2Shadow.Dispose()
 
                 btnSave.Paint(g)
                 btnCancel.Paint(g)
@@ -144,7 +145,9 @@ Public Class IcoSetting
         Try
             ' Paints at once through CreateGraphics instead of waiting for Invalidate. OnPaint
             ' ignores Area and redraws the whole screen.
-            Me.OnPaint(New PaintEventArgs(Me.CreateGraphics, Area))
+            Using g As Graphics = Me.CreateGraphics
+                Me.OnPaint(New PaintEventArgs(g, Area))
+            End Using
         Catch ex As Exception
             If Debug = True Then WriteLog("Ico Setting Redraw Error: " & ex.Message)
         End Try
@@ -193,7 +196,9 @@ Public Class IcoSetting
 
                 If Not BmpSettings Is Nothing Then BmpSettings.Dispose()
                 ' BmpSettings is replaced with what is on screen at this moment.
-                BmpSettings = New Bitmap(GetScreenshot(CreateGraphics, ClientRectangle))
+                Using g As Graphics = CreateGraphics(), Shot As Bitmap = GetScreenshot(g, ClientRectangle)
+                    BmpSettings = New Bitmap(Shot)
+                End Using
 
                 ' The timer is stopped and disposed before Close so no tick repaints a closed
                 ' form.
@@ -211,7 +216,9 @@ Public Class IcoSetting
                 UpdateiFonz = False
 
                 If Not BmpSettings Is Nothing Then BmpSettings.Dispose()
-                BmpSettings = New Bitmap(GetScreenshot(CreateGraphics, ClientRectangle))
+                Using g As Graphics = CreateGraphics(), Shot As Bitmap = GetScreenshot(g, ClientRectangle)
+                    BmpSettings = New Bitmap(Shot)
+                End Using
 
                 tmrStat.Enabled = False
                 tmrStat.Dispose()

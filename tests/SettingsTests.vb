@@ -104,13 +104,18 @@ Public Class SettingsTests
         Phone.SetAndDrawTopIcons(Nothing)
         Using S As Settings = Open()
             Dim Sample As Color
+            Dim Frame As Bitmap = Nothing
             Launcher.WithDialogs(Sub(F)
                                      Dim P As GetColor = TryCast(F, GetColor)
                                      If P Is Nothing Then Exit Sub
                                      Sample = P.pcbColor.BackColor
+                                     Frame = Config.BmpSettings2
+                                     P.Refresh()
                                      Launcher.Tap(P, "btnCancel")
                                  End Sub, Sub() S.btnTopBarCol.PerformClick())
             Assert.Equal(Color.Black.ToArgb, Sample.ToArgb)
+            ' A repaint frees the frame it replaces.
+            Assert.Throws(Of ArgumentException)(Function() Frame.Width)
             S.pcbBackColor.BackColor = Color.FromArgb(255, 10, 20, 30)
             Launcher.WithDialogs(Sub(F)
                                      Dim P As GetColor = TryCast(F, GetColor)
