@@ -176,9 +176,9 @@ Public Class GetColor
                 Me.Redraw(btnOk.ClientArea)
 
                 ' The screenshot is taken while the form is still showing.
-                Using g As Graphics = Me.CreateGraphics(), Shot As Bitmap = Utils.GetScreenshot(g, Me.ClientRectangle)
+                Using g As Graphics = Me.CreateGraphics()
                     Config.BmpSettings2.Dispose()
-                    Config.BmpSettings2 = New Bitmap(Shot)
+                    Config.BmpSettings2 = Utils.GetScreenshot(g, Me.ClientRectangle)
                 End Using
                 DisposeStatus()
                 Me.Close()
@@ -194,9 +194,9 @@ Public Class GetColor
                 ' Col is put back before closing, so a caller reading Col after Cancel gets the
                 ' colour it passed in.
                 Col = OldCol
-                Using g As Graphics = Me.CreateGraphics(), Shot As Bitmap = Utils.GetScreenshot(g, Me.ClientRectangle)
+                Using g As Graphics = Me.CreateGraphics()
                     Config.BmpSettings2.Dispose()
-                    Config.BmpSettings2 = New Bitmap(Shot)
+                    Config.BmpSettings2 = Utils.GetScreenshot(g, Me.ClientRectangle)
                 End Using
                 DisposeStatus()
                 Me.Close()

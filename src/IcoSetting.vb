@@ -196,8 +196,8 @@ Public Class IcoSetting
 
                 If Not BmpSettings Is Nothing Then BmpSettings.Dispose()
                 ' BmpSettings is replaced with what is on screen at this moment.
-                Using g As Graphics = CreateGraphics(), Shot As Bitmap = GetScreenshot(g, ClientRectangle)
-                    BmpSettings = New Bitmap(Shot)
+                Using g As Graphics = CreateGraphics()
+                    BmpSettings = GetScreenshot(g, ClientRectangle)
                 End Using
 
                 ' The timer is stopped and disposed before Close so no tick repaints a closed
@@ -216,8 +216,8 @@ Public Class IcoSetting
                 UpdateiFonz = False
 
                 If Not BmpSettings Is Nothing Then BmpSettings.Dispose()
-                Using g As Graphics = CreateGraphics(), Shot As Bitmap = GetScreenshot(g, ClientRectangle)
-                    BmpSettings = New Bitmap(Shot)
+                Using g As Graphics = CreateGraphics()
+                    BmpSettings = GetScreenshot(g, ClientRectangle)
                 End Using
 
                 tmrStat.Enabled = False

@@ -1385,8 +1385,8 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                             End If
                             ' The current form is captured into BmpSettings before its icon panel
                             ' is hidden, so the slide animation draws the form as it was.
-                            Using gs As Graphics = isett.CreateGraphics, Shot As Bitmap = GetScreenshot(gs, isett.ClientRectangle)
-                                Config.BmpSettings = New Bitmap(Shot)
+                            Using gs As Graphics = isett.CreateGraphics
+                                Config.BmpSettings = GetScreenshot(gs, isett.ClientRectangle)
                             End Using
                             isett.pnlIco.Visible = False
                             fare.Redraw(fare.ClientRectangle)
