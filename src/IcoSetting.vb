@@ -37,7 +37,7 @@ Public Class IcoSetting
 
     Private WithEvents tmrStat As New Timer
 
-    Private PrevWidth As Integer = -1
+    Private PrevRotation As Integer = -1
 
     ''' <summary>
     ''' Left empty because OnPaint covers the whole screen, so erasing first would only add flicker.
@@ -503,12 +503,11 @@ Public Class IcoSetting
 
     Private Sub tmrStat_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmrStat.Tick
         SetAndDrawTopIcons(Me)
-        ' PrevWidth holds the last DisplayRotation. Its start value of -1 makes the first tick
-        ' place Cancel.
-        If PrevWidth <> SystemState.DisplayRotation Then
+        ' The start value of -1 makes the first tick place Cancel.
+        If PrevRotation <> SystemState.DisplayRotation Then
             btnCancel.SetPos(New Point(Screen.PrimaryScreen.Bounds.Width - Cancel.Width - (5 * Scala), 27 * Scala))
 
-            PrevWidth = SystemState.DisplayRotation
+            PrevRotation = SystemState.DisplayRotation
         End If
         ' The whole form is repainted on each tick so the status icons stay current.
         Me.Invalidate()

@@ -43,7 +43,7 @@ Public Class drateTix
 
     Private WithEvents tmrStat As Timer
 
-    Private PrevWidth As Integer
+    Private PrevRotation As Integer
 
     Private CalApp As OutlookSession
     Private UpdateCalApp As Integer
@@ -106,7 +106,7 @@ Public Class drateTix
                 miAbout.Text = Config.Menu_About
                 miMinimize.Text = Config.Menu_Minimize
                 miExit.Text = Config.Menu_Exit
-                PrevWidth = SystemState.DisplayRotation
+                PrevRotation = SystemState.DisplayRotation
                 Start = False
             End If
 
@@ -343,7 +343,7 @@ Public Class drateTix
                 End If
             End If
 
-            If PrevWidth <> SystemState.DisplayRotation Then
+            If PrevRotation <> SystemState.DisplayRotation Then
                 LoadPage = True
                 SetBackGround()
                 OpenSetX = Screen.PrimaryScreen.Bounds.Width
@@ -382,7 +382,7 @@ Public Class drateTix
 
                 DrawWallIcons(SystemState.DisplayRotation)
 
-                PrevWidth = SystemState.DisplayRotation
+                PrevRotation = SystemState.DisplayRotation
             End If
 
             Invalidate()
@@ -636,19 +636,19 @@ Public Class drateTix
                     Dim B As Byte = 0
                     If LoadPage Then
                         Dim PosIcoY As Integer = CInt(Phone.TopTextSize.Height + 13 * Config.Scala)
-                        Dim PosIcoNextY As Integer = 0
+                        Dim PosIcoNextX As Integer = 0
 
                         If ViewPage < Config.NewPage Then
                             If ViewPage = 1 And Config.NewPage = Config.NPages Then
-                                PosIcoNextY = WallIconsX - DW
+                                PosIcoNextX = WallIconsX - DW
                             Else
-                                PosIcoNextY = WallIconsX + DW
+                                PosIcoNextX = WallIconsX + DW
                             End If
                         ElseIf ViewPage > Config.NewPage Then
                             If ViewPage = Config.NPages And Config.NewPage = 1 Then
-                                PosIcoNextY = WallIconsX + DW
+                                PosIcoNextX = WallIconsX + DW
                             Else
-                                PosIcoNextY = WallIconsX - DW
+                                PosIcoNextX = WallIconsX - DW
                             End If
                         End If
 
@@ -662,7 +662,7 @@ Public Class drateTix
                                     GraphicsUnit.Pixel, MyTransparentAttributes)
 
                                 If ViewPage <> Config.NewPage Then
-                                    .DrawImage(WallIcons(Config.NewPage - 1), New Rectangle(PosIcoNextY, PosIcoY, _
+                                    .DrawImage(WallIcons(Config.NewPage - 1), New Rectangle(PosIcoNextX, PosIcoY, _
                                         WallIcons(Config.NewPage - 1).Width, WallIcons(Config.NewPage - 1).Height), _
                                         0, 0, WallIcons(Config.NewPage - 1).Width, WallIcons(Config.NewPage - 1).Height, _
                                         GraphicsUnit.Pixel, MyTransparentAttributes)
@@ -671,12 +671,12 @@ Public Class drateTix
                         Else
                             .DrawImage(WallIcons(ViewPage - 1), WallIconsX, PosIcoY)
 
-                            If ViewPage <> Config.NewPage Then .DrawImage(WallIcons(Config.NewPage - 1), PosIcoNextY, PosIcoY)
+                            If ViewPage <> Config.NewPage Then .DrawImage(WallIcons(Config.NewPage - 1), PosIcoNextX, PosIcoY)
                         End If
                     Else
-                        For Each Mymm In MyImms
+                        For Each MyImm In MyImms
                             If Not IcoSel < 0 AndAlso IcoSel = B Then
-                                PosPush = New Rectangle(Mymm.X - 2, Mymm.Y - 2, Mymm.Width + 4, Mymm.Height + 4)
+                                PosPush = New Rectangle(MyImm.X - 2, MyImm.Y - 2, MyImm.Width + 4, MyImm.Height + 4)
                                 Using Bmp As New Bitmap(PosPush.Width, PosPush.Height)
                                     Using G As Graphics = Graphics.FromImage(Bmp)
                                         G.Clear(Color.White)
@@ -685,21 +685,21 @@ Public Class drateTix
                                 End Using
                             End If
 
-                            Mymm.Paint(GR)
+                            MyImm.Paint(GR)
 
                             If Config.ShowNameIcos Then
                                 Dim NameW As SizeF = GR.MeasureString(MyImms(B).Name, Config.IcoFont)
-                                GR.DrawString(Mymm.Name, Config.IcoFont, ShadowNameBrush, _
-                                    Mymm.X - (NameW.Width - Mymm.Width) / 2 + 1, Mymm.Y + Config.DimAltIco + 2)
-                                GR.DrawString(Mymm.Name, Config.IcoFont, NameBrush, _
-                                    Mymm.X - (NameW.Width - Mymm.Width) / 2, Mymm.Y + Config.DimAltIco + 1)
+                                GR.DrawString(MyImm.Name, Config.IcoFont, ShadowNameBrush, _
+                                    MyImm.X - (NameW.Width - MyImm.Width) / 2 + 1, MyImm.Y + Config.DimAltIco + 2)
+                                GR.DrawString(MyImm.Name, Config.IcoFont, NameBrush, _
+                                    MyImm.X - (NameW.Width - MyImm.Width) / 2, MyImm.Y + Config.DimAltIco + 1)
                             End If
                             B += 1
                         Next
 
                         B = 0
-                        For Each Mymm In MyImms
-                            Call DrawNotifications(GR, Mymm, Config.ColPages(ViewPage - 1).TypeIco(B))
+                        For Each MyImm In MyImms
+                            Call DrawNotifications(GR, MyImm, Config.ColPages(ViewPage - 1).TypeIco(B))
                             B += 1
                         Next
                     End If
@@ -1218,8 +1218,8 @@ Public Class drateTix
 
     Private Sub miThemeLoad_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles miThemeLoad.Click
         Try
-            Dim PathTema As String = String.Empty, NomeTema As String = String.Empty
-            OpenFile(Me, "*.drateTix", Config.Title_LoadTheme, "", PathTema, NomeTema)
+            Dim PathTema As String = String.Empty, CartellaTema As String = String.Empty
+            OpenFile(Me, "*.drateTix", Config.Title_LoadTheme, "", PathTema, CartellaTema)
 
             If PathTema <> String.Empty Then
                 If MessageBox.Show(Config.Message_LoadTheme, Config.Title_LoadTheme, MessageBoxButtons.YesNo, MessageBoxIcon.Question, _
@@ -2312,34 +2312,34 @@ Public Class drateTix
     End Sub
 
     Private Sub DrawWallIcons(ByVal Rotation As Integer)
-        Dim BiasYIcos As Integer, NewYIcos As Integer, WallBackIcons As Integer
-        Dim HorizontalBrush As SolidBrush, HorizontalPenShadow As SolidBrush
-        Dim HorizontalDistance As Integer, MaxY As Integer, BiasXIcos As Integer
+        Dim StepXIcos As Integer, HeightIcos As Integer, PosXIcos As Integer
+        Dim NameBrush As SolidBrush, ShadowNameBrush As SolidBrush
+        Dim HorizontalDistance As Integer, WallWidth As Integer, MarginXIcos As Integer
         Dim PosYIcos As Integer
 
         Select Case Rotation
             Case 0, 180
                 If Screen.PrimaryScreen.Bounds.Width > Screen.PrimaryScreen.Bounds.Height Then
-                    MaxY = Screen.PrimaryScreen.Bounds.Height
+                    WallWidth = Screen.PrimaryScreen.Bounds.Height
                 Else
-                    MaxY = Screen.PrimaryScreen.Bounds.Width
+                    WallWidth = Screen.PrimaryScreen.Bounds.Width
                 End If
             Case 90, 270
                 If Screen.PrimaryScreen.Bounds.Width > Screen.PrimaryScreen.Bounds.Height Then
-                    MaxY = Screen.PrimaryScreen.Bounds.Width
+                    WallWidth = Screen.PrimaryScreen.Bounds.Width
                 Else
-                    MaxY = Screen.PrimaryScreen.Bounds.Height
+                    WallWidth = Screen.PrimaryScreen.Bounds.Height
                 End If
         End Select
 
         Select Case Rotation
             Case 0, 180
-                HorizontalDistance = CInt((MaxY - (Config.NumIcoP * Config.DimLargIco)) / Config.NumIcoP)
+                HorizontalDistance = CInt((WallWidth - (Config.NumIcoP * Config.DimLargIco)) / Config.NumIcoP)
             Case 90, 270
-                HorizontalDistance = CInt((MaxY - (Config.NumIcoL * Config.DimLargIco)) / Config.NumIcoL)
+                HorizontalDistance = CInt((WallWidth - (Config.NumIcoL * Config.DimLargIco)) / Config.NumIcoL)
         End Select
-        BiasYIcos = Config.DimLargIco + HorizontalDistance
-        BiasXIcos = CInt(HorizontalDistance / 2)
+        StepXIcos = Config.DimLargIco + HorizontalDistance
+        MarginXIcos = CInt(HorizontalDistance / 2)
 
         For Each B In WallIcons
             B.Dispose()
@@ -2347,70 +2347,70 @@ Public Class drateTix
         Next
         WallIcons.Clear()
 
-        HorizontalBrush = New SolidBrush(Config.ColorNameIcos)
-        HorizontalPenShadow = New SolidBrush(Config.ShadowNameIcos)
+        NameBrush = New SolidBrush(Config.ColorNameIcos)
+        ShadowNameBrush = New SolidBrush(Config.ShadowNameIcos)
         For B As Byte = 0 To Config.NPages - 1
             Select Case Rotation
                 Case 0, 180
                     If (Config.ColPages(B).NIcos + 1) Mod Config.NumIcoP = 0 Then
-                        NewYIcos = CInt((Config.DimAltIco + Config.IconTextSize.Height + 10) * ((Config.ColPages(B).NIcos + 1) \ Config.NumIcoP))
+                        HeightIcos = CInt((Config.DimAltIco + Config.IconTextSize.Height + 10) * ((Config.ColPages(B).NIcos + 1) \ Config.NumIcoP))
                     Else
-                        NewYIcos = CInt((Config.DimAltIco + Config.IconTextSize.Height + 10) * ((Config.ColPages(B).NIcos + 1) \ Config.NumIcoP + 1))
+                        HeightIcos = CInt((Config.DimAltIco + Config.IconTextSize.Height + 10) * ((Config.ColPages(B).NIcos + 1) \ Config.NumIcoP + 1))
                     End If
                 Case 90, 270
                     If (Config.ColPages(B).NIcos + 1) Mod Config.NumIcoL = 0 Then
-                        NewYIcos = CInt((Config.DimAltIco + Config.IconTextSize.Height + 10) * ((Config.ColPages(B).NIcos + 1) \ Config.NumIcoL))
+                        HeightIcos = CInt((Config.DimAltIco + Config.IconTextSize.Height + 10) * ((Config.ColPages(B).NIcos + 1) \ Config.NumIcoL))
                     Else
-                        NewYIcos = CInt((Config.DimAltIco + Config.IconTextSize.Height + 10) * ((Config.ColPages(B).NIcos + 1) \ Config.NumIcoL + 1))
+                        HeightIcos = CInt((Config.DimAltIco + Config.IconTextSize.Height + 10) * ((Config.ColPages(B).NIcos + 1) \ Config.NumIcoL + 1))
                     End If
             End Select
 
-            Using BMP As New Bitmap(MaxY, NewYIcos)
+            Using BMP As New Bitmap(WallWidth, HeightIcos)
                 Using GR As Graphics = Graphics.FromImage(BMP)
                     If WallBackImage Then
                         GR.Clear(Color.Magenta)
                     Else
                         GR.Clear(Config.BackCol)
                     End If
-                    WallBackIcons = BiasXIcos
+                    PosXIcos = MarginXIcos
                     PosYIcos = 0
                     For A As Byte = 0 To Config.ColPages(B).NIcos
 
                         Using IconeTras As New Imaging.ImageAttributes
-                            Dim Bitmap1 As Bitmap = Config.ColPages(B).Icos(A)
-                            IconeTras.SetColorKey(Bitmap1.GetPixel(0, 0), Bitmap1.GetPixel(0, 0))
-                            GR.DrawImage(Config.ColPages(B).Icos(A), New Rectangle(WallBackIcons, PosYIcos, _
+                            Dim IcoBmp As Bitmap = Config.ColPages(B).Icos(A)
+                            IconeTras.SetColorKey(IcoBmp.GetPixel(0, 0), IcoBmp.GetPixel(0, 0))
+                            GR.DrawImage(Config.ColPages(B).Icos(A), New Rectangle(PosXIcos, PosYIcos, _
                                 Config.DimLargIco, Config.DimAltIco), 0, 0, _
-                                Bitmap1.Width, Bitmap1.Height, GraphicsUnit.Pixel, IconeTras)
+                                IcoBmp.Width, IcoBmp.Height, GraphicsUnit.Pixel, IconeTras)
 
                             If Config.ColPages(B).TypeIco(A) = "Calendar" Then
-                                DrawCalendar(GR, False, New Point(WallBackIcons, PosYIcos), New Size(Config.DimLargIco, Config.DimAltIco))
+                                DrawCalendar(GR, False, New Point(PosXIcos, PosYIcos), New Size(Config.DimLargIco, Config.DimAltIco))
                             End If
 
                             If Config.ShowNameIcos Then
                                 Dim NameW As SizeF = GR.MeasureString(Config.ColPages(B).Names(A), Config.IcoFont)
-                                GR.DrawString(Config.ColPages(B).Names(A), Config.IcoFont, HorizontalPenShadow, WallBackIcons - ((NameW.Width - Config.DimLargIco) / 2) + 1, _
+                                GR.DrawString(Config.ColPages(B).Names(A), Config.IcoFont, ShadowNameBrush, PosXIcos - ((NameW.Width - Config.DimLargIco) / 2) + 1, _
                                     PosYIcos + Config.DimAltIco + 2)
-                                GR.DrawString(Config.ColPages(B).Names(A), Config.IcoFont, HorizontalBrush, WallBackIcons - ((NameW.Width - Config.DimLargIco) / 2), _
+                                GR.DrawString(Config.ColPages(B).Names(A), Config.IcoFont, NameBrush, PosXIcos - ((NameW.Width - Config.DimLargIco) / 2), _
                             PosYIcos + Config.DimAltIco + 1)
                             End If
-                            Bitmap1 = Nothing
+                            IcoBmp = Nothing
                         End Using
 
                         Select Case Rotation
                             Case 0, 180
                                 If (A + 1) Mod Config.NumIcoP = 0 Then
                                     PosYIcos = CInt(PosYIcos + (Config.DimAltIco + Config.IconTextSize.Height + 10))
-                                    WallBackIcons = BiasXIcos
+                                    PosXIcos = MarginXIcos
                                 Else
-                                    WallBackIcons += BiasYIcos
+                                    PosXIcos += StepXIcos
                                 End If
                             Case 90, 270
                                 If (A + 1) Mod Config.NumIcoL = 0 Then
                                     PosYIcos = CInt(PosYIcos + (Config.DimAltIco + Config.IconTextSize.Height + 6))
-                                    WallBackIcons = BiasXIcos
+                                    PosXIcos = MarginXIcos
                                 Else
-                                    WallBackIcons += BiasYIcos
+                                    PosXIcos += StepXIcos
                                 End If
                         End Select
                     Next
@@ -2418,6 +2418,6 @@ Public Class drateTix
                 WallIcons.Add(BMP.Clone)
             End Using
         Next
-        HorizontalBrush.Dispose() : HorizontalPenShadow.Dispose()
+        NameBrush.Dispose() : ShadowNameBrush.Dispose()
     End Sub
 End Class
