@@ -8,16 +8,16 @@ Partial Class Settings
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Settings))
         Me.cmbPage = New System.Windows.Forms.ComboBox
         Me.Label10 = New System.Windows.Forms.Label
-        Me.txtIcosPage = New System.Windows.Forms.NumericUpDown
+        Me.nudIcosPage = New System.Windows.Forms.NumericUpDown
         Me.Label8 = New System.Windows.Forms.Label
-        Me.txtNPages = New System.Windows.Forms.NumericUpDown
+        Me.nudNPages = New System.Windows.Forms.NumericUpDown
         Me.Label7 = New System.Windows.Forms.Label
         Me.Label12 = New System.Windows.Forms.Label
         Me.cmbAnimation = New System.Windows.Forms.ComboBox
         Me.chkViewWelcome = New System.Windows.Forms.CheckBox
         Me.chkMoveRandom = New System.Windows.Forms.CheckBox
-        Me.chkFadeOut = New System.Windows.Forms.CheckBox
-        Me.chkFadeIn = New System.Windows.Forms.CheckBox
+        Me.chkFadeSlides = New System.Windows.Forms.CheckBox
+        Me.chkFadeInOut = New System.Windows.Forms.CheckBox
         Me.tbBottomBarTransp = New System.Windows.Forms.TrackBar
         Me.Label6 = New System.Windows.Forms.Label
         Me.tbTopBarTransp = New System.Windows.Forms.TrackBar
@@ -25,9 +25,9 @@ Partial Class Settings
         Me.btnTopTextCol = New System.Windows.Forms.Button
         Me.btnTopBarCol = New System.Windows.Forms.Button
         Me.Label11 = New System.Windows.Forms.Label
-        Me.txtDimAltIco = New System.Windows.Forms.NumericUpDown
+        Me.nudDimAltIco = New System.Windows.Forms.NumericUpDown
         Me.Label9 = New System.Windows.Forms.Label
-        Me.txtDimLargIco = New System.Windows.Forms.NumericUpDown
+        Me.nudDimLargIco = New System.Windows.Forms.NumericUpDown
         Me.btnIcosColor = New System.Windows.Forms.Button
         Me.pnlBackColor = New System.Windows.Forms.Panel
         Me.pcbBackColor = New System.Windows.Forms.PictureBox
@@ -201,19 +201,19 @@ Partial Class Settings
         Me.Label10.Size = New System.Drawing.Size(157, 19)
         Me.Label10.Text = "N° icons x page selected"
         '
-        'txtIcosPage
+        'nudIcosPage
         '
-        Me.txtIcosPage.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.txtIcosPage.BackColor = System.Drawing.Color.White
-        Me.txtIcosPage.Enabled = False
-        Me.txtIcosPage.ForeColor = System.Drawing.Color.MidnightBlue
-        Me.txtIcosPage.Location = New System.Drawing.Point(167, 92)
-        Me.txtIcosPage.Maximum = New Decimal(New Integer() {30, 0, 0, 0})
-        Me.txtIcosPage.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.txtIcosPage.Name = "txtIcosPage"
-        Me.txtIcosPage.Size = New System.Drawing.Size(47, 22)
-        Me.txtIcosPage.TabIndex = 2
-        Me.txtIcosPage.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudIcosPage.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.nudIcosPage.BackColor = System.Drawing.Color.White
+        Me.nudIcosPage.Enabled = False
+        Me.nudIcosPage.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.nudIcosPage.Location = New System.Drawing.Point(167, 92)
+        Me.nudIcosPage.Maximum = New Decimal(New Integer() {30, 0, 0, 0})
+        Me.nudIcosPage.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudIcosPage.Name = "nudIcosPage"
+        Me.nudIcosPage.Size = New System.Drawing.Size(47, 22)
+        Me.nudIcosPage.TabIndex = 2
+        Me.nudIcosPage.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label8
         '
@@ -225,18 +225,18 @@ Partial Class Settings
         Me.Label8.Size = New System.Drawing.Size(86, 20)
         Me.Label8.Text = "Select page"
         '
-        'txtNPages
+        'nudNPages
         '
-        Me.txtNPages.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.txtNPages.BackColor = System.Drawing.Color.White
-        Me.txtNPages.ForeColor = System.Drawing.Color.MidnightBlue
-        Me.txtNPages.Location = New System.Drawing.Point(167, 28)
-        Me.txtNPages.Maximum = New Decimal(New Integer() {20, 0, 0, 0})
-        Me.txtNPages.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
-        Me.txtNPages.Name = "txtNPages"
-        Me.txtNPages.Size = New System.Drawing.Size(47, 22)
-        Me.txtNPages.TabIndex = 0
-        Me.txtNPages.Value = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudNPages.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.nudNPages.BackColor = System.Drawing.Color.White
+        Me.nudNPages.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.nudNPages.Location = New System.Drawing.Point(167, 28)
+        Me.nudNPages.Maximum = New Decimal(New Integer() {20, 0, 0, 0})
+        Me.nudNPages.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
+        Me.nudNPages.Name = "nudNPages"
+        Me.nudNPages.Size = New System.Drawing.Size(47, 22)
+        Me.nudNPages.TabIndex = 0
+        Me.nudNPages.Value = New Decimal(New Integer() {1, 0, 0, 0})
         '
         'Label7
         '
@@ -297,31 +297,31 @@ Partial Class Settings
         Me.chkMoveRandom.TabIndex = 3
         Me.chkMoveRandom.Text = "Move icons randomly"
         '
-        'chkFadeOut
+        'chkFadeSlides
         '
-        Me.chkFadeOut.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.chkFadeSlides.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.chkFadeOut.BackColor = System.Drawing.Color.White
-        Me.chkFadeOut.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
-        Me.chkFadeOut.ForeColor = System.Drawing.Color.Black
-        Me.chkFadeOut.Location = New System.Drawing.Point(4, 153)
-        Me.chkFadeOut.Name = "chkFadeOut"
-        Me.chkFadeOut.Size = New System.Drawing.Size(102, 20)
-        Me.chkFadeOut.TabIndex = 2
-        Me.chkFadeOut.Text = "Fade out"
+        Me.chkFadeSlides.BackColor = System.Drawing.Color.White
+        Me.chkFadeSlides.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.chkFadeSlides.ForeColor = System.Drawing.Color.Black
+        Me.chkFadeSlides.Location = New System.Drawing.Point(4, 153)
+        Me.chkFadeSlides.Name = "chkFadeSlides"
+        Me.chkFadeSlides.Size = New System.Drawing.Size(102, 20)
+        Me.chkFadeSlides.TabIndex = 2
+        Me.chkFadeSlides.Text = "Fade out"
         '
-        'chkFadeIn
+        'chkFadeInOut
         '
-        Me.chkFadeIn.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+        Me.chkFadeInOut.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.chkFadeIn.BackColor = System.Drawing.Color.White
-        Me.chkFadeIn.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
-        Me.chkFadeIn.ForeColor = System.Drawing.Color.Black
-        Me.chkFadeIn.Location = New System.Drawing.Point(4, 127)
-        Me.chkFadeIn.Name = "chkFadeIn"
-        Me.chkFadeIn.Size = New System.Drawing.Size(102, 20)
-        Me.chkFadeIn.TabIndex = 1
-        Me.chkFadeIn.Text = "Fade in"
+        Me.chkFadeInOut.BackColor = System.Drawing.Color.White
+        Me.chkFadeInOut.Font = New System.Drawing.Font("Arial", 9.0!, System.Drawing.FontStyle.Bold)
+        Me.chkFadeInOut.ForeColor = System.Drawing.Color.Black
+        Me.chkFadeInOut.Location = New System.Drawing.Point(4, 127)
+        Me.chkFadeInOut.Name = "chkFadeInOut"
+        Me.chkFadeInOut.Size = New System.Drawing.Size(102, 20)
+        Me.chkFadeInOut.TabIndex = 1
+        Me.chkFadeInOut.Text = "Fade in"
         '
         'tbBottomBarTransp
         '
@@ -397,19 +397,19 @@ Partial Class Settings
         Me.Label11.Size = New System.Drawing.Size(48, 20)
         Me.Label11.Text = "Height"
         '
-        'txtDimAltIco
+        'nudDimAltIco
         '
-        Me.txtDimAltIco.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.txtDimAltIco.BackColor = System.Drawing.Color.White
-        Me.txtDimAltIco.ForeColor = System.Drawing.Color.MidnightBlue
-        Me.txtDimAltIco.Increment = New Decimal(New Integer() {2, 0, 0, 0})
-        Me.txtDimAltIco.Location = New System.Drawing.Point(159, 28)
-        Me.txtDimAltIco.Maximum = New Decimal(New Integer() {128, 0, 0, 0})
-        Me.txtDimAltIco.Minimum = New Decimal(New Integer() {36, 0, 0, 0})
-        Me.txtDimAltIco.Name = "txtDimAltIco"
-        Me.txtDimAltIco.Size = New System.Drawing.Size(55, 22)
-        Me.txtDimAltIco.TabIndex = 1
-        Me.txtDimAltIco.Value = New Decimal(New Integer() {128, 0, 0, 0})
+        Me.nudDimAltIco.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.nudDimAltIco.BackColor = System.Drawing.Color.White
+        Me.nudDimAltIco.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.nudDimAltIco.Increment = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.nudDimAltIco.Location = New System.Drawing.Point(159, 28)
+        Me.nudDimAltIco.Maximum = New Decimal(New Integer() {128, 0, 0, 0})
+        Me.nudDimAltIco.Minimum = New Decimal(New Integer() {36, 0, 0, 0})
+        Me.nudDimAltIco.Name = "nudDimAltIco"
+        Me.nudDimAltIco.Size = New System.Drawing.Size(55, 22)
+        Me.nudDimAltIco.TabIndex = 1
+        Me.nudDimAltIco.Value = New Decimal(New Integer() {128, 0, 0, 0})
         '
         'Label9
         '
@@ -421,18 +421,18 @@ Partial Class Settings
         Me.Label9.Size = New System.Drawing.Size(42, 20)
         Me.Label9.Text = "Width"
         '
-        'txtDimLargIco
+        'nudDimLargIco
         '
-        Me.txtDimLargIco.BackColor = System.Drawing.Color.White
-        Me.txtDimLargIco.ForeColor = System.Drawing.Color.MidnightBlue
-        Me.txtDimLargIco.Increment = New Decimal(New Integer() {2, 0, 0, 0})
-        Me.txtDimLargIco.Location = New System.Drawing.Point(47, 28)
-        Me.txtDimLargIco.Maximum = New Decimal(New Integer() {128, 0, 0, 0})
-        Me.txtDimLargIco.Minimum = New Decimal(New Integer() {36, 0, 0, 0})
-        Me.txtDimLargIco.Name = "txtDimLargIco"
-        Me.txtDimLargIco.Size = New System.Drawing.Size(55, 22)
-        Me.txtDimLargIco.TabIndex = 0
-        Me.txtDimLargIco.Value = New Decimal(New Integer() {128, 0, 0, 0})
+        Me.nudDimLargIco.BackColor = System.Drawing.Color.White
+        Me.nudDimLargIco.ForeColor = System.Drawing.Color.MidnightBlue
+        Me.nudDimLargIco.Increment = New Decimal(New Integer() {2, 0, 0, 0})
+        Me.nudDimLargIco.Location = New System.Drawing.Point(47, 28)
+        Me.nudDimLargIco.Maximum = New Decimal(New Integer() {128, 0, 0, 0})
+        Me.nudDimLargIco.Minimum = New Decimal(New Integer() {36, 0, 0, 0})
+        Me.nudDimLargIco.Name = "nudDimLargIco"
+        Me.nudDimLargIco.Size = New System.Drawing.Size(55, 22)
+        Me.nudDimLargIco.TabIndex = 0
+        Me.nudDimLargIco.Value = New Decimal(New Integer() {128, 0, 0, 0})
         '
         'btnIcosColor
         '
@@ -982,11 +982,11 @@ Partial Class Settings
         Me.pnlVarOptions.Controls.Add(Me.PictureBox59)
         Me.pnlVarOptions.Controls.Add(Me.Label12)
         Me.pnlVarOptions.Controls.Add(Me.lblVarOptions)
-        Me.pnlVarOptions.Controls.Add(Me.chkFadeOut)
+        Me.pnlVarOptions.Controls.Add(Me.chkFadeSlides)
         Me.pnlVarOptions.Controls.Add(Me.cmbAnimation)
         Me.pnlVarOptions.Controls.Add(Me.chkMoveRandom)
         Me.pnlVarOptions.Controls.Add(Me.chkViewWelcome)
-        Me.pnlVarOptions.Controls.Add(Me.chkFadeIn)
+        Me.pnlVarOptions.Controls.Add(Me.chkFadeInOut)
         Me.pnlVarOptions.Location = New System.Drawing.Point(3, 1054)
         Me.pnlVarOptions.Name = "pnlVarOptions"
         Me.pnlVarOptions.Size = New System.Drawing.Size(221, 258)
@@ -1338,11 +1338,11 @@ Partial Class Settings
         Me.pnlPages.Controls.Add(Me.PictureBox37)
         Me.pnlPages.Controls.Add(Me.Label8)
         Me.pnlPages.Controls.Add(Me.PictureBox38)
-        Me.pnlPages.Controls.Add(Me.txtIcosPage)
+        Me.pnlPages.Controls.Add(Me.nudIcosPage)
         Me.pnlPages.Controls.Add(Me.PictureBox39)
         Me.pnlPages.Controls.Add(Me.Label7)
         Me.pnlPages.Controls.Add(Me.PictureBox40)
-        Me.pnlPages.Controls.Add(Me.txtNPages)
+        Me.pnlPages.Controls.Add(Me.nudNPages)
         Me.pnlPages.Controls.Add(Me.PictureBox41)
         Me.pnlPages.Controls.Add(Me.PictureBox42)
         Me.pnlPages.Controls.Add(Me.PictureBox43)
@@ -1475,13 +1475,13 @@ Partial Class Settings
         Me.pnlIcons.Controls.Add(Me.PictureBox30)
         Me.pnlIcons.Controls.Add(Me.Label11)
         Me.pnlIcons.Controls.Add(Me.PictureBox31)
-        Me.pnlIcons.Controls.Add(Me.txtDimAltIco)
+        Me.pnlIcons.Controls.Add(Me.nudDimAltIco)
         Me.pnlIcons.Controls.Add(Me.PictureBox32)
         Me.pnlIcons.Controls.Add(Me.pnlIconTextOut)
         Me.pnlIcons.Controls.Add(Me.lblIcons)
         Me.pnlIcons.Controls.Add(Me.Label9)
         Me.pnlIcons.Controls.Add(Me.btnIcosColor)
-        Me.pnlIcons.Controls.Add(Me.txtDimLargIco)
+        Me.pnlIcons.Controls.Add(Me.nudDimLargIco)
         Me.pnlIcons.Location = New System.Drawing.Point(3, 320)
         Me.pnlIcons.Name = "pnlIcons"
         Me.pnlIcons.Size = New System.Drawing.Size(221, 272)

@@ -14,8 +14,8 @@ Partial Public Class Settings
     Friend WithEvents txtWallP As System.Windows.Forms.TextBox
     Friend WithEvents Label4 As System.Windows.Forms.Label
     Friend WithEvents chkMoveRandom As System.Windows.Forms.CheckBox
-    Friend WithEvents chkFadeOut As System.Windows.Forms.CheckBox
-    Friend WithEvents chkFadeIn As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFadeSlides As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFadeInOut As System.Windows.Forms.CheckBox
     Friend WithEvents chkViewWelcome As System.Windows.Forms.CheckBox
     Friend WithEvents btnTopTextCol As System.Windows.Forms.Button
     Friend WithEvents pcbTopTextCol As System.Windows.Forms.PictureBox
@@ -31,20 +31,20 @@ Partial Public Class Settings
     Friend WithEvents Label5 As System.Windows.Forms.Label
     Friend WithEvents Label8 As System.Windows.Forms.Label
     ''' <summary>
-    ''' Despite the txt prefix, this is a NumericUpDown. Its Value is a Decimal, so it needs an
-    ''' explicit conversion wherever an Integer count is stored or compared.
+    ''' A NumericUpDown's Value is a Decimal, so it needs an explicit conversion wherever an Integer
+    ''' count is stored or compared.
     ''' </summary>
-    Friend WithEvents txtNPages As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudNPages As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label7 As System.Windows.Forms.Label
-    Friend WithEvents txtIcosPage As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudIcosPage As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label10 As System.Windows.Forms.Label
     Friend WithEvents cmbPage As System.Windows.Forms.ComboBox
     Friend WithEvents btnIcosColor As System.Windows.Forms.Button
     Friend WithEvents pcbIcosColor As System.Windows.Forms.PictureBox
     Friend WithEvents Label11 As System.Windows.Forms.Label
-    Friend WithEvents txtDimAltIco As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudDimAltIco As System.Windows.Forms.NumericUpDown
     Friend WithEvents Label9 As System.Windows.Forms.Label
-    Friend WithEvents txtDimLargIco As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudDimLargIco As System.Windows.Forms.NumericUpDown
     Friend WithEvents pnlBackColor As System.Windows.Forms.Panel
     Friend WithEvents Label12 As System.Windows.Forms.Label
     Friend WithEvents cmbAnimation As System.Windows.Forms.ComboBox
@@ -217,7 +217,7 @@ Partial Public Class Settings
                 {chkVoiceMail, Config.Label_chkVoiceMail}, {chkTasks, Config.Label_chkTasks}, {chkCalend, Config.Label_chkCalend},
                 {Label19, Config.Label_lblDaysCalendar}, {lblVarOptions, Config.Label_lblVarOptions}, {chkWinStartup, Config.Label_chkWinStartup},
                 {Label1, Config.Label_lblStartSound}, {chkViewWelcome, Config.Label_chkViewWelcome}, {chkRequestExit, Config.Label_chkRequestExit},
-                {chkFadeIn, Config.Label_chkFadeInOut}, {Label12, Config.Label_lblAnimation}, {chkFadeOut, Config.Label_chkFadeSlides},
+                {chkFadeInOut, Config.Label_chkFadeInOut}, {Label12, Config.Label_lblAnimation}, {chkFadeSlides, Config.Label_chkFadeSlides},
                 {Label15, Config.Label_lblSpeedSlide}}
             For Each Label As KeyValuePair(Of Control, String) In Labels
                 Label.Key.Text = Label.Value
@@ -242,8 +242,8 @@ Partial Public Class Settings
             tbTopBarTransp.Value = Config.TopBarTransp
             tbBottomBarTransp.Value = Config.BottomBarTransp
             chkTopBarSettings.Checked = Config.TopBarSettings
-            txtDimLargIco.Value = Config.DimLargIco
-            txtDimAltIco.Value = Config.DimAltIco
+            nudDimLargIco.Value = Config.DimLargIco
+            nudDimAltIco.Value = Config.DimAltIco
             chkShowIcoNames.Checked = Config.ShowNameIcos
             chkIconPushed.Checked = Config.PushIcons
             chkVisDay.Checked = Config.VisDay
@@ -251,7 +251,7 @@ Partial Public Class Settings
             nudNumIcoP.Value = Config.NumIcoP
             nudNumIcoL.Value = Config.NumIcoL
             nudNumIcoBottom.Value = Config.NumIcoBottom + 1
-            txtNPages.Value = Config.NPages
+            nudNPages.Value = Config.NPages
             txtNPages_ValueChanged(sender, e)
             chkGestMinimize.Checked = Config.GestMinimize
             chkGestSettings.Checked = Config.GestSettings
@@ -267,8 +267,8 @@ Partial Public Class Settings
             txtStartSound.Text = Config.StartSound
             chkViewWelcome.Checked = Config.ViewWelcome
             chkRequestExit.Checked = Config.RequestExit
-            chkFadeIn.Checked = Config.FadeInOut
-            chkFadeOut.Checked = Config.FadeSlides
+            chkFadeInOut.Checked = Config.FadeInOut
+            chkFadeSlides.Checked = Config.FadeSlides
             cmbAnimation.Text = Config.Animation
             tbVelSlide.Value = Config.VelSlide
         Catch ex As Exception
@@ -321,9 +321,9 @@ Partial Public Class Settings
     ''' cmbPage lists the page numbers. InitializeComponent's Minimum moves Value before the form
     ''' has loaded; that change leaves the loaded counts alone.
     ''' </summary>
-    Private Sub txtNPages_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNPages.ValueChanged
+    Private Sub txtNPages_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudNPages.ValueChanged
         If Not IsHandleCreated Then Exit Sub
-        Dim Pages As Integer = CInt(txtNPages.Value)
+        Dim Pages As Integer = CInt(nudNPages.Value)
         Dim Before As Integer = Config.NIcosPage.Length
         ReDim Preserve Config.NIcosPage(Pages - 1)
         For num As Integer = Before To Pages - 1
@@ -337,12 +337,12 @@ Partial Public Class Settings
     End Sub
 
     Private Sub cmbPage_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmbPage.SelectedIndexChanged
-        If cmbPage.SelectedIndex >= 0 Then txtIcosPage.Value = Config.NIcosPage(cmbPage.SelectedIndex) + 1
-        txtIcosPage.Enabled = cmbPage.SelectedIndex >= 0
+        If cmbPage.SelectedIndex >= 0 Then nudIcosPage.Value = Config.NIcosPage(cmbPage.SelectedIndex) + 1
+        nudIcosPage.Enabled = cmbPage.SelectedIndex >= 0
     End Sub
 
-    Private Sub txtIcosPage_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtIcosPage.ValueChanged
-        If cmbPage.SelectedIndex >= 0 Then Config.NIcosPage(cmbPage.SelectedIndex) = CInt(txtIcosPage.Value) - 1
+    Private Sub txtIcosPage_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudIcosPage.ValueChanged
+        If cmbPage.SelectedIndex >= 0 Then Config.NIcosPage(cmbPage.SelectedIndex) = CInt(nudIcosPage.Value) - 1
     End Sub
 
     ''' <summary>
@@ -374,8 +374,8 @@ Partial Public Class Settings
             Config.TopBarTransp = tbTopBarTransp.Value
             Config.BottomBarTransp = tbBottomBarTransp.Value
             Config.TopBarSettings = chkTopBarSettings.Checked
-            Config.DimLargIco = CInt(txtDimLargIco.Value)
-            Config.DimAltIco = CInt(txtDimAltIco.Value)
+            Config.DimLargIco = CInt(nudDimLargIco.Value)
+            Config.DimAltIco = CInt(nudDimAltIco.Value)
             Config.ShowNameIcos = chkShowIcoNames.Checked
             Config.PushIcons = chkIconPushed.Checked
             Config.VisDay = chkVisDay.Checked
@@ -383,7 +383,7 @@ Partial Public Class Settings
             Config.NumIcoP = CInt(nudNumIcoP.Value)
             Config.NumIcoL = CInt(nudNumIcoL.Value)
             Config.NumIcoBottom = CInt(nudNumIcoBottom.Value) - 1
-            Config.NPages = CInt(txtNPages.Value)
+            Config.NPages = CInt(nudNPages.Value)
             Config.GestMinimize = chkGestMinimize.Checked
             Config.GestSettings = chkGestSettings.Checked
             Config.ViewNumCalls = chkCalls.Checked
@@ -398,8 +398,8 @@ Partial Public Class Settings
             Config.StartSound = txtStartSound.Text
             Config.ViewWelcome = chkViewWelcome.Checked
             Config.RequestExit = chkRequestExit.Checked
-            Config.FadeInOut = chkFadeIn.Checked
-            Config.FadeSlides = chkFadeOut.Checked
+            Config.FadeInOut = chkFadeInOut.Checked
+            Config.FadeSlides = chkFadeSlides.Checked
             Config.Animation = cmbAnimation.Text
             Config.VelSlide = tbVelSlide.Value
 

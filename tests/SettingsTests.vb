@@ -20,12 +20,12 @@ Public Class SettingsTests
         Using S As Settings = Open()
             Assert.Equal(Color.FromArgb(255, 1, 2, 3).ToArgb, S.pcbBackColor.BackColor.ToArgb)
             Assert.Equal(3D, S.nudNumIcoBottom.Value)
-            Assert.Equal(3D, S.txtNPages.Value)
+            Assert.Equal(3D, S.nudNPages.Value)
             Assert.Equal("Nothing", S.cmbAnimation.Text)
-            Assert.Equal(12D, S.txtIcosPage.Value)
-            Assert.True(S.txtIcosPage.Enabled)
+            Assert.Equal(12D, S.nudIcosPage.Value)
+            Assert.True(S.nudIcosPage.Enabled)
             S.cmbPage.SelectedIndex = 1
-            Assert.Equal(6D, S.txtIcosPage.Value)
+            Assert.Equal(6D, S.nudIcosPage.Value)
             Assert.Equal("Pagine", S.lblPages.Text)
             Assert.Equal(Config.Title_Settings, S.Text)
         End Using
@@ -36,17 +36,17 @@ Public Class SettingsTests
     Public Sub PageControlsFollowTheNumberOfPagesAndTheChosenPage()
         Launcher.FreshSettings()
         Using S As Settings = Open()
-            S.txtNPages.Value = 3
+            S.nudNPages.Value = 3
             Assert.Equal({11, 11, 11}, Config.NIcosPage)
             Assert.Equal(3, S.cmbPage.Items.Count)
             S.cmbPage.SelectedIndex = 1
-            S.txtIcosPage.Value = 7
+            S.nudIcosPage.Value = 7
             Assert.Equal(6, Config.NIcosPage(1))
             S.cmbPage.SelectedIndex = 0
-            Assert.Equal(12D, S.txtIcosPage.Value)
+            Assert.Equal(12D, S.nudIcosPage.Value)
             S.cmbPage.SelectedIndex = 1
-            Assert.Equal(7D, S.txtIcosPage.Value)
-            S.txtNPages.Value = 2
+            Assert.Equal(7D, S.nudIcosPage.Value)
+            S.nudNPages.Value = 2
             Assert.Equal({11, 6}, Config.NIcosPage)
         End Using
     End Sub
@@ -63,7 +63,7 @@ Public Class SettingsTests
         Dim S As Settings = Open()
         S.nudNumIcoP.Value = 3
         S.cmbPage.SelectedIndex = 1
-        S.txtIcosPage.Value = 4
+        S.nudIcosPage.Value = 4
         S.pcbBackColor.BackColor = Color.FromArgb(255, 9, 8, 7)
         Dim Messages As List(Of String) = Launcher.Answering(DialogResult.Yes, Sub() S.Close())
         Assert.Equal({Config.Message_ConfirmSave}, Messages)
