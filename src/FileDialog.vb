@@ -53,13 +53,13 @@ Public Class FileDialog
                     g.DrawString(Title1, titleFont, New SolidBrush(Color.White), posx, 40 - titleSize.Height)
 
                     'fileTypes
-                    Dim sizeof As SizeF = g.MeasureString(Title2, titleFont)
-                    Dim posxo As Integer = CInt((btnCancel.X - (btnOk.X + btnOk.Width)) / 2 - sizeof.Width / 2 + (btnOk.X + btnOk.Width))
+                    Dim title2Size As SizeF = g.MeasureString(Title2, titleFont)
+                    Dim posx2 As Integer = CInt((btnCancel.X - (btnOk.X + btnOk.Width)) / 2 - title2Size.Width / 2 + (btnOk.X + btnOk.Width))
                     'String Shadow
-                    g.DrawString(Title2, titleFont, New SolidBrush(Color.Black), posxo, 59 - sizeof.Height)
+                    g.DrawString(Title2, titleFont, New SolidBrush(Color.Black), posx2, 59 - title2Size.Height)
 
                     'String
-                    g.DrawString(Title2, titleFont, New SolidBrush(Color.White), posxo, 60 - sizeof.Height)
+                    g.DrawString(Title2, titleFont, New SolidBrush(Color.White), posx2, 60 - title2Size.Height)
                     'fine filetypes
                 Else
                     'String Shadow
@@ -112,7 +112,7 @@ Public Class FileDialog
         Me.Invalidate(New Rectangle(0, 0, Me.Width, Phone.TopBarBMPSet.Height))
     End Sub
 
-    Private Sub SearchFile_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Click
+    Private Sub FileDialog_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Click
         ' MousePosition is in screen coordinates; they match the form's because it is maximized at
         ' 0,0.
         If btnOk.HitTest(MousePosition.X, MousePosition.Y) Then
@@ -146,7 +146,7 @@ Public Class FileDialog
         End If
     End Sub
 
-    Private Sub SearchFile_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FileDialog_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         btnOk.ImageDown = Config.Ok_Push
         btnCancel.ImageDown = Config.Cancel_Push
 
@@ -162,7 +162,7 @@ Public Class FileDialog
         ListDirectory(PathOut, lvFiles)
     End Sub
 
-    Private Sub GetColor_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub FileDialog_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         ' Cancel sits against the right edge, so its position follows the width.
         btnCancel.SetPos(New Point(Me.Width - Config.Cancel.Width - 5, 27))
         tmrSearch_Tick(sender, e)
@@ -171,11 +171,11 @@ Public Class FileDialog
     ''' <summary>
     ''' The status timer runs only while the form has focus.
     ''' </summary>
-    Private Sub Color_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LostFocus
+    Private Sub FileDialog_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.LostFocus
         tmrSearch.Enabled = False
     End Sub
 
-    Private Sub Color_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
+    Private Sub FileDialog_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.GotFocus
         tmrSearch.Enabled = True
     End Sub
 
@@ -183,29 +183,28 @@ Public Class FileDialog
         Cursor.Current = Cursors.WaitCursor
         lv.Items.Clear()
 
-        ' Despite the names, sl holds folders and slDir holds files. Both are keyed by full path,
-        ' so a file matched by two patterns in Exts is listed once.
-        Dim sl As New SortedList()
-        Dim slDir As New SortedList()
+        ' Both lists are keyed by full path, so a file matched by two patterns in Exts is listed once.
+        Dim slDirs As New SortedList()
+        Dim slFiles As New SortedList()
 
         ' Create a DirectoryInfo object .
         Dim di As New DirectoryInfo(Perc)
 
 
         For Each driDir As DirectoryInfo In di.GetDirectories()
-            sl.Add(driDir.FullName, driDir.Name)
+            slDirs.Add(driDir.FullName, driDir.Name)
         Next
 
         If Exts <> String.Empty Then
             ' Exts is a "|"-separated list of search patterns, for example "*.jpg|*.png".
             For Each f As String In Exts.Split(New Char() {"|"c})
                 For Each driFile As FileInfo In di.GetFiles(f)
-                    slDir(driFile.FullName) = driFile.Name
+                    slFiles(driFile.FullName) = driFile.Name
                 Next
             Next
         Else
             For Each driFile As FileInfo In di.GetFiles()
-                slDir.Add(driFile.FullName, driFile.Name)
+                slFiles.Add(driFile.FullName, driFile.Name)
             Next
         End If
 
@@ -218,14 +217,14 @@ Public Class FileDialog
             lvi.ImageIndex = 0
             lv.Items.Add(lvi)
         End If
-        For Each elm As String In sl.Values
+        For Each elm As String In slDirs.Values
             Dim lvi As New ListViewItem(elm)
             lvi.ImageIndex = 1
             lv.Items.Add(lvi)
         Next
 
         'popolamento listview files
-        For Each elm As String In slDir.Values
+        For Each elm As String In slFiles.Values
             Dim lvi As New ListViewItem(elm)
             ' The ending is matched without the dot, so a name such as "telecom" counts as a
             ' program.

@@ -1322,23 +1322,23 @@ Public Declare Function BitBlt Lib "coredll.dll" _
         Dim isett As IcoSetting
         Try
             Cursor.Current = Cursors.WaitCursor : Cursor.Show()
-            Using fare As FileDialog = New FileDialog()
-                fare.Save = False
-                fare.Exts = FilterExts
-                fare.Title1 = Title1
+            Using fopen As FileDialog = New FileDialog()
+                fopen.Save = False
+                fopen.Exts = FilterExts
+                fopen.Title1 = Title1
                 ' "Add" is the name LoadAllPages gives empty slots, so it is not shown as a
                 ' subtitle.
-                If Title2 <> String.Empty And Title2 <> "Add" Then fare.Title2 = Title2
+                If Title2 <> String.Empty And Title2 <> "Add" Then fopen.Title2 = Title2
                 ' Browsing starts in the folder of the previous file, keeping the trailing
                 ' backslash. For example, "\My Documents\a.png" becomes "\My Documents\".
-                If PathPrec <> String.Empty Then fare.PathOut = PathPrec.Substring(0, PathPrec.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
+                If PathPrec <> String.Empty Then fopen.PathOut = PathPrec.Substring(0, PathPrec.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                 ' An empty, root or vanished folder falls back to PathDefault, and then to the
                 ' root.
-                If fare.PathOut = String.Empty Or fare.PathOut = IO.Path.DirectorySeparatorChar Or Not System.IO.Directory.Exists(fare.PathOut) Then
+                If fopen.PathOut = String.Empty Or fopen.PathOut = IO.Path.DirectorySeparatorChar Or Not System.IO.Directory.Exists(fopen.PathOut) Then
                     If PathDefault <> String.Empty Then
-                        fare.PathOut = PathDefault
+                        fopen.PathOut = PathDefault
                     Else
-                        fare.PathOut = "\"
+                        fopen.PathOut = "\"
                     End If
                 End If
                 Select Case frmOrig.Name
@@ -1346,7 +1346,7 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                         f = TryCast(frmOrig, drateTix)
                         If Config.Animation = "Slide" AndAlso f IsNot Nothing Then
                             f.OpenSettings = True
-                            fare.Redraw(fare.ClientRectangle)
+                            fopen.Redraw(fopen.ClientRectangle)
                             If Not Config.BmpSettings Is Nothing Then
                                 Config.BmpSettings.Dispose()
                             End If
@@ -1357,12 +1357,12 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                         ' The wait cursor covers building the dialog and the slide-in redraw. It
                         ' is reset before the modal dialog takes over.
                         Cursor.Current = Cursors.Default : Cursor.Hide()
-                        fare.ShowDialog()
+                        fopen.ShowDialog()
 
-                        If fare.Filename <> String.Empty Then
-                            If System.IO.File.Exists(fare.Filename) Then
-                                PathPrec = fare.Filename
-                                PathDefault = fare.PathOut
+                        If fopen.Filename <> String.Empty Then
+                            If System.IO.File.Exists(fopen.Filename) Then
+                                PathPrec = fopen.Filename
+                                PathDefault = fopen.PathOut
                             Else
                                 MessageBox.Show(Config.Message_FileNotFound, Config.Message_Error, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
                             End If
@@ -1389,17 +1389,17 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                                 Config.BmpSettings = GetScreenshot(gs, isett.ClientRectangle)
                             End Using
                             isett.pnlIco.Visible = False
-                            fare.Redraw(fare.ClientRectangle)
+                            fopen.Redraw(fopen.ClientRectangle)
                             isett.Redraw(isett.ClientRectangle)
                         End If
 
                         Cursor.Current = Cursors.Default : Cursor.Hide()
-                        fare.ShowDialog()
+                        fopen.ShowDialog()
 
-                        If fare.Filename <> String.Empty Then
-                            If System.IO.File.Exists(fare.Filename) Then
-                                PathPrec = fare.Filename
-                                PathDefault = fare.PathOut
+                        If fopen.Filename <> String.Empty Then
+                            If System.IO.File.Exists(fopen.Filename) Then
+                                PathPrec = fopen.Filename
+                                PathDefault = fopen.PathOut
                             Else
                                 MessageBox.Show(Config.Message_FileNotFound, Config.Message_Error, MessageBoxButtons.OK, MessageBoxIcon.Asterisk, MessageBoxDefaultButton.Button1)
                             End If
