@@ -112,20 +112,20 @@ Public Class IcoSetting
 
                 g.FillRectangle(BackSet, 0, 0, width, BackSet.Image.Height)
 
-                Dim trd2Fill As Brush = New SolidBrush(Color.White)
-                Dim trd2Font As New Font("Tahoma", 12, FontStyle.Bold)
-                Dim trd2Shadow As Brush = New SolidBrush(Color.Black)
-                Dim sz2 As SizeF = g.MeasureString(Title_IconSettings, trd2Font)
+                Dim titleFill As Brush = New SolidBrush(Color.White)
+                Dim titleFont As New Font("Tahoma", 12, FontStyle.Bold)
+                Dim titleShadow As Brush = New SolidBrush(Color.Black)
+                Dim titleSize As SizeF = g.MeasureString(Title_IconSettings, titleFont)
                 ' Centres the title in the gap between Save's right edge and Cancel's left edge.
                 ' For example, Save ending at 65, Cancel at 175 and a text width of 80 give 55 -
                 ' 40 + 65 = 80.
-                Dim x As Integer = ((btnCancel.X - (btnSave.X + btnSave.Width)) / 2) - sz2.Width / 2 + btnSave.X + btnSave.Width
+                Dim x As Integer = ((btnCancel.X - (btnSave.X + btnSave.Width)) / 2) - titleSize.Width / 2 + btnSave.X + btnSave.Width
 
                 ' The black copy is drawn 1*Scala higher and first, so the white copy on top
                 ' leaves a shadow along its upper edge.
-                g.DrawString(Title_IconSettings, trd2Font, trd2Shadow, CType(x, Single), CType(50 * Scala, Single) - sz2.Height)
-                g.DrawString(Title_IconSettings, trd2Font, trd2Fill, CType(x, Single), CType(51 * Scala, Single) - sz2.Height)
-                trd2Fill.Dispose() : trd2Font.Dispose() : trd2Shadow.Dispose()
+                g.DrawString(Title_IconSettings, titleFont, titleShadow, x, 50 * Scala - titleSize.Height)
+                g.DrawString(Title_IconSettings, titleFont, titleFill, x, 51 * Scala - titleSize.Height)
+                titleFill.Dispose() : titleFont.Dispose() : titleShadow.Dispose()
 
                 btnSave.Paint(g)
                 btnCancel.Paint(g)
