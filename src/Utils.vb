@@ -180,8 +180,8 @@ Public Declare Function BitBlt Lib "coredll.dll" _
 
                     'NOTIONE: creare le Enumerazioni per le costanti "bf".
                     'In questo modo non è necessario ricordare tutti i valori validi ad ogni utilizzo.
-                    bf.BlendOp = CType(BlendOperation.AC_SRC_OVER, Byte)
-                    bf.BlendFlags = CType(BlendFlags.Zero, Byte)
+                    bf.BlendOp = BlendOperation.AC_SRC_OVER
+                    bf.BlendFlags = BlendFlags.Zero
                     bf.SourceConstantAlpha = CType(transp, Byte) '/*cheats for fading*/ 
                     bf.AlphaFormat = 0
 
@@ -222,18 +222,17 @@ Public Declare Function BitBlt Lib "coredll.dll" _
             Dim lVol As Integer = 0
             waveOutGetVolume(IntPtr.Zero, lVol)
             Select Case lVol
-                Case 0
+                Case Volumes.OFF
                     Vol = "OFF"
-                Case CInt(&H33333333)
+                Case Volumes.LOW
                     Vol = "LOW"
-                Case CInt(&H66666666)
+                Case Volumes.NORMAL
                     Vol = "NORMAL"
-                Case CInt(&H99999999)
+                Case Volumes.MEDIUM
                     Vol = "MEDIUM"
-                Case CInt(&HCCCCCCCC)
+                Case Volumes.HIGH
                     Vol = "HIGH"
-                ' As a VB hex literal, &HFFFFFFFF is the Integer -1, the same value as VERY_HIGH.
-                Case &HFFFFFFFF
+                Case Volumes.VERY_HIGH
                     Vol = "VERY_HIGH"
                 Case Else
                     Vol = "OFF"
@@ -266,7 +265,7 @@ Public Declare Function BitBlt Lib "coredll.dll" _
     ''' </summary>
     Public Sub SoundPlay(ByVal Filename As String)
         Try
-            WCE_PlaySound(Filename, IntPtr.Zero, Fix(Flags.SND_ASYNC Or Flags.SND_FILENAME))
+            WCE_PlaySound(Filename, IntPtr.Zero, Flags.SND_ASYNC Or Flags.SND_FILENAME)
         Catch ex As Exception
             If Config.Debug Then WriteLog("Utils SoundPlay Error: " & ex.Message)
         End Try
@@ -278,8 +277,8 @@ Public Declare Function BitBlt Lib "coredll.dll" _
         Dim sLine As String
         Dim sNameVal As String
         Dim sPth As String
-        Dim sDyn As String
-        Dim sNam As String
+        Dim sName As String
+        Dim sValue As String
         Dim sTmp As String
         Try
             If Config.Debug Then WriteLog("LoadSettings")
@@ -312,12 +311,12 @@ Public Declare Function BitBlt Lib "coredll.dll" _
                     End If
                     ' The key is the text before the first "=". The value is all the text after it.
                     ' A line with no "=" throws here, which ends the import at that line.
-                    sDyn = sNameVal.Split("="c)(0)
-                    sNam = sNameVal.Substring(sDyn.Length + 1)
+                    sName = sNameVal.Split("="c)(0)
+                    sValue = sNameVal.Substring(sName.Length + 1)
                     If sPth <> String.Empty Then
-                        SetMyReg(sDyn, sNam, sPth)
+                        SetMyReg(sName, sValue, sPth)
                     Else
-                        SetMyReg(sDyn, sNam, "")
+                        SetMyReg(sName, sValue, "")
                     End If
 
                     sLine = sr.ReadLine
@@ -1479,14 +1478,14 @@ Public Declare Function BitBlt Lib "coredll.dll" _
     Public Sub DrawBmp(ByVal g As Graphics, ByVal BmpOrig As Bitmap, ByVal Transparency As Integer, ByVal Area As Rectangle, ByVal Pos As Point)
         Try
             If Transparency > 0 Then
-                Using bmpLz As Bitmap = New Bitmap(Area.Width, Area.Height)
-                    Using grLz As Graphics = Graphics.FromImage(bmpLz)
-                        grLz.DrawImage(BmpOrig, New Rectangle(0, 0, Area.Width, Area.Height), Area, GraphicsUnit.Pixel)
+                Using bmpArea As Bitmap = New Bitmap(Area.Width, Area.Height)
+                    Using grArea As Graphics = Graphics.FromImage(bmpArea)
+                        grArea.DrawImage(BmpOrig, New Rectangle(0, 0, Area.Width, Area.Height), Area, GraphicsUnit.Pixel)
                     End Using
                     If Transparency < 255 Then
-                        DrawAlpha(g, bmpLz, Transparency, Pos.X, Pos.Y)
+                        DrawAlpha(g, bmpArea, Transparency, Pos.X, Pos.Y)
                     Else
-                        g.DrawImage(bmpLz, Pos.X, Pos.Y)
+                        g.DrawImage(bmpArea, Pos.X, Pos.Y)
                     End If
                 End Using
             End If
