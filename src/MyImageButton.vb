@@ -244,8 +244,7 @@ Public Class MyImageButton
     ''' </summary>
     Public Function GetPos() As Point
         Try
-            Dim res As New Point(m_X, m_Y)
-            Return res
+            Return New Point(m_X, m_Y)
         Catch ex As Exception
             If Config.Debug Then Utils.WriteLog("MyImageButton GetPos Error: " & ex.Message)
         End Try

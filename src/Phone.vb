@@ -123,7 +123,6 @@ Module Phone
     End Function
 
     Public Function GetWF(ByVal Settings As Boolean) As Bitmap
-        Dim WF As Bitmap = Nothing
         Try
             If WFActive() Then
                 If Settings = True Then
@@ -135,7 +134,7 @@ Module Phone
         Catch ex As Exception
             If Debug Then Utils.WriteLog("Phone GetWF Error: " & ex.Message)
         End Try
-        Return WF
+        Return Nothing
     End Function
 
     Public Function WFActive() As Boolean
@@ -154,7 +153,6 @@ Module Phone
     End Function
 
     Public Function GetBT(ByVal Settings As Boolean) As Bitmap
-        Dim bt As Bitmap = Nothing
         Try
             If BTActive() Then
                 If Settings = True Then
@@ -166,7 +164,7 @@ Module Phone
         Catch ex As Exception
             If Debug Then Utils.WriteLog("Phone GetBT Error: " & ex.Message)
         End Try
-        Return bt
+        Return Nothing
     End Function
 
     Public Function BTActive() As Boolean
@@ -186,7 +184,6 @@ Module Phone
     End Function
 
     Public Function GetAlarm(ByVal Settings As Boolean) As Bitmap
-        Dim alarmImage As Bitmap = Nothing
         Try
             If AlarmActive() Then
                 If Settings = True Then
@@ -198,7 +195,7 @@ Module Phone
         Catch ex As Exception
             If Debug Then Utils.WriteLog("Phone GetAlarm Error: " & ex.Message)
         End Try
-        Return alarmImage
+        Return Nothing
     End Function
 
     Public Function AlarmActive() As Boolean
@@ -218,7 +215,6 @@ Module Phone
     End Function
 
     Public Function GetRing(ByVal Settings As Boolean) As Bitmap
-        Dim ring As Bitmap = Nothing
         Try
             ' Modes "0", "1" and "2" map to normal, vibrate and silent. Any other value falls
             ' through and returns Nothing. A missing value defaults to "0", so it shows as normal.
@@ -246,11 +242,10 @@ Module Phone
         Catch ex As Exception
             If Debug Then Utils.WriteLog("Phone GetRing Error: " & ex.Message)
         End Try
-        Return ring
+        Return Nothing
     End Function
 
     Public Function GetRingTxt() As String
-        Dim ring As String = Nothing
         Try
             ' Must use the same mode mapping as GetRing so the text and the icon agree. An unknown
             ' mode returns Nothing.
@@ -266,7 +261,7 @@ Module Phone
         Catch ex As Exception
             If Debug Then Utils.WriteLog("Phone GetRingTxt Error: " & ex.Message)
         End Try
-        Return ring
+        Return Nothing
     End Function
 
     Public Function GetBatteria(ByVal Settings As Boolean) As Bitmap
@@ -416,7 +411,6 @@ Module Phone
     End Function
 
     Public Function GetLineaBmpTxT() As String
-        Dim linea As String = Nothing
         Try
             ' Must keep the same thresholds as GetLineaBmp so the text names the band whose icon
             ' is shown. Zero or less returns Nothing.
@@ -435,7 +429,7 @@ Module Phone
         Catch ex As Exception
             If Debug Then Utils.WriteLog("Phone GetLineaBmpTxT Error: " & ex.Message)
         End Try
-        Return linea
+        Return Nothing
     End Function
 
     Public Function GetLineaTxt() As Windows.Forms.Label

@@ -46,7 +46,7 @@ Partial Public Class Welcome
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         Try
-            Dim inMov As Boolean = False
+            Dim inPlace As Boolean = False
             Dim ScreenWidth As Integer = Screen.PrimaryScreen.Bounds.Width
             Dim ScreenHeight As Integer = Screen.PrimaryScreen.Bounds.Height
             If outTit Then
@@ -85,7 +85,7 @@ Partial Public Class Welcome
                         Utils.DrawAlpha(bg, WiFonz, TranspTit, CInt(ScreenWidth / 2 - WiFonz.Width / 2), 10 * Config.Scala)
                         Utils.DrawAlpha(bg, By, TranspBy, CInt(ScreenWidth / 2 - By.Width / 2), 90 * Config.Scala)
                     Else
-                        inMov = MoveMyImages(arIco, arPosIco)
+                        inPlace = MoveMyImages(arIco, arPosIco)
                     End If
                     e.Graphics.DrawImage(bf, 0, 0)
                     ' Captures the finished frame, with both images fully opaque, on the paint
@@ -95,7 +95,7 @@ Partial Public Class Welcome
             End Using
             ' Set after the frame is drawn, so the title fade starts on the next paint and icons
             ' stop moving.
-            If inMov Then inTit = True
+            If inPlace Then inTit = True
         Catch ex As Exception
             If Config.Debug Then Utils.WriteLog("Welcome OnPaint Error: " + ex.Message)
         End Try

@@ -245,8 +245,7 @@ Public Class drateTixButton
 
     Public Sub Paint(ByVal gx As Graphics)
 
-        Dim src As Rectangle
-        Dim wrapMode As Imaging.ImageAttributes
+        Dim pushedAttributes As Imaging.ImageAttributes
         Dim transColor As System.Drawing.Color
 
         Try
@@ -277,15 +276,15 @@ Public Class drateTixButton
 
                 Else
                     If (Me.m_Transparent) Then
-                        wrapMode = New ImageAttributes
+                        pushedAttributes = New ImageAttributes
                         ' Finally disposes the attributes even when drawing throws.
                         Try
                             transColor = GetTransparentColor(Me.m_imageDown)
-                            wrapMode.SetColorKey(transColor, transColor)
-                            gx.DrawImage(Me.m_imageDown, Me.m_clientArea, 0, 0, Me.m_imageDown.Width, Me.m_imageDown.Height, GraphicsUnit.Pixel, wrapMode)
+                            pushedAttributes.SetColorKey(transColor, transColor)
+                            gx.DrawImage(Me.m_imageDown, Me.m_clientArea, 0, 0, Me.m_imageDown.Width, Me.m_imageDown.Height, GraphicsUnit.Pixel, pushedAttributes)
                         Finally
-                            If (Not (wrapMode) Is Nothing) Then
-                                CType(wrapMode, IDisposable).Dispose()
+                            If pushedAttributes IsNot Nothing Then
+                                pushedAttributes.Dispose()
                             End If
                         End Try
                     Else
@@ -327,8 +326,7 @@ Public Class drateTixButton
         ' Returns X and Y, which are kept apart from ClientArea; HitTest and Paint use only
         ' ClientArea.
         Try
-            Dim p As New Point(Me.m_X, Me.m_Y)
-            Return p
+            Return New Point(Me.m_X, Me.m_Y)
         Catch ex As Exception
             If Config.Debug Then WriteLog("MyImageButton GetPos Error: " & ex.Message)
         End Try
