@@ -741,12 +741,12 @@ Public Class drateTix
 
                     'DrawBottomIcons
                     Dim PosBmpBotom As Point
-                    Dim PosBitPush As Rectangle
+                    Dim BottomBarArea As Rectangle
                     B = 0
                     If Config.NumIcoBottom >= 0 Then
-                        PosBitPush = New Rectangle(0, 0, Config.BottomBar.Width, Config.BottomBar.Height)
+                        BottomBarArea = New Rectangle(0, 0, Config.BottomBar.Width, Config.BottomBar.Height)
                         PosBmpBotom = New Point(0, DH - Config.BottomBar.Height)
-                        DrawBmp(GR, Config.BottomBar, Config.BottomBarTransp, PosBitPush, PosBmpBotom)
+                        DrawBmp(GR, Config.BottomBar, Config.BottomBarTransp, BottomBarArea, PosBmpBotom)
                     End If
 
                     If Not MyBottomImms Is Nothing Then
