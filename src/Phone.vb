@@ -65,7 +65,6 @@ Module Phone
     Private LineaVeryLowSet As Bitmap = New Bitmap(IO.Path.Combine(Config.DirGfx, "LineaVeryLow_settings.bmp"))
     Public TopBarBMP As Bitmap
     Public TopBarBMPSet As Bitmap
-    Private UpdateTopBar As Date
 
     Public Batteria As New drateTixButton("Batteria")
     Public BatteriaSet As New drateTixButton("BatteriaSet")

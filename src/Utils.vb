@@ -321,7 +321,6 @@ Public Declare Function BitBlt Lib "coredll.dll" _
 
                     sLine = sr.ReadLine
                 End While
-                sr.Close()
                 End Using
             Else
                 sTmp = GetMyReg("DimAltIco")
