@@ -101,7 +101,9 @@ Public Class FileDialog
     End Sub
 
     Public Sub Redraw(ByVal Area As Rectangle)
-        Me.OnPaint(New PaintEventArgs(Me.CreateGraphics, Area))
+        Using g As Graphics = Me.CreateGraphics
+            Me.OnPaint(New PaintEventArgs(g, Area))
+        End Using
     End Sub
 
     Private Sub tmrSearch_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles tmrSearch.Tick

@@ -82,7 +82,9 @@ Public Class drateTix
                 WallIcons = New List(Of Bitmap)
                 WallIconsX = DW
                 WallIconsNextX = 0
-                Config.WindowsBack = GetScreenshot(CreateGraphics, Screen.PrimaryScreen.Bounds)
+                Using GR As Graphics = CreateGraphics()
+                    Config.WindowsBack = GetScreenshot(GR, Screen.PrimaryScreen.Bounds)
+                End Using
                 tmrStat = New Timer
                 tmrStat.Interval = 1000
                 tmrStat.Enabled = True
@@ -401,7 +403,9 @@ Public Class drateTix
                     If Config.WindowsBack IsNot Nothing Then
                         Config.WindowsBack.Dispose()
                     End If
-                    Config.WindowsBack = New Bitmap(GetScreenshot(CreateGraphics, ClientRectangle))
+                    Using GR As Graphics = CreateGraphics()
+                        Config.WindowsBack = GetScreenshot(GR, ClientRectangle)
+                    End Using
                     FirstBMP = False
                     Using W As New Welcome
                         W.ShowDialog()
@@ -1060,7 +1064,7 @@ Public Class drateTix
             If File.Exists(Config.DirProgram + "\utils\minimize.exe") Then
                 LoadPage = True
                 Minimize = True
-                If Config.Animation = "Slide" Then OnPaint(New PaintEventArgs(Me.CreateGraphics, Me.ClientRectangle))
+                If Config.Animation = "Slide" Then Redraw(ClientRectangle)
                 StartProgram(Config.DirProgram + "\utils\minimize.exe", "", False, False)
             End If
         Catch ex As Exception
@@ -2019,7 +2023,7 @@ Public Class drateTix
                 If Config.Animation = "Slide" Then
                     OpenSettings = True
                     IcoSet.Redraw(IcoSet.ClientRectangle)
-                    OnPaint(New PaintEventArgs(Me.CreateGraphics, Me.ClientRectangle))
+                    Redraw(ClientRectangle)
                 End If
                 IcoSet.IcoName = IcoName
                 IcoSet.IcoIcon = IcoIcon
@@ -2042,7 +2046,7 @@ Public Class drateTix
             End Using
             If Config.Animation = "Slide" Then
                 CloseSettings = True
-                OnPaint(New PaintEventArgs(Me.CreateGraphics, Me.ClientRectangle))
+                Redraw(ClientRectangle)
             End If
 
             If Config.UpdateiFonz Then
